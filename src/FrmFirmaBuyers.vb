@@ -1,0 +1,65 @@
+Imports System.Runtime.InteropServices
+Imports System.IO
+Imports System.Data.SqlClient
+Public Class FrmFirmaBuyers
+    <DllImport("user32.Dll", EntryPoint:="ReleaseCapture")>
+    Private Shared Sub ReleaseCapture()
+    End Sub
+    <DllImport("user32.Dll", EntryPoint:="SendMessage")>
+    Private Shared Sub SendMessage(ByVal hWnd As IntPtr, ByVal wMsg As Integer, ByVal wParam As Integer, ByVal lParam As Integer)
+    End Sub
+    Private Sub Label1_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Label1.MouseMove
+        ReleaseCapture()
+        ' Releasing capture first and sending WM_SYSCOMMAND with the move code starts the system's
+        ' own window drag, so the borderless form moves as if its title bar were grabbed.
+        SendMessage(Me.Handle, &H112, &HF012, 0)
+    End Sub
+    Private Sub Panel2_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Panel2.MouseMove
+        ReleaseCapture()
+        SendMessage(Me.Handle, &H112, &HF012, 0)
+    End Sub
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        Me.Close()
+    End Sub
+    Private Sub btnBuscImg_Click(sender As Object, e As EventArgs) Handles btnBuscImg.Click
+        If OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
+            ' Image.FromFile keeps the chosen file locked while the image is in use.
+            Foto.Image = Image.FromFile(OpenFileDialog1.FileName)
+            ' Zoom fits the picked image inside the box, unlike the placeholder's centred layout.
+            Foto.SizeMode = PictureBoxSizeMode.Zoom
+        End If
+    End Sub
+
+    Private Sub btnGuardarImg_Click(sender As Object, e As EventArgs) Handles btnGuardarImg.Click
+        Try
+            Dim stream As New IO.MemoryStream()
+            Dim nveImage = CType(Foto.Image, Image)
+            nveImage.Save(stream, Foto.Image.RawFormat)
+            Dim foto1 As Byte() = stream.GetBuffer()
+            Dim cn As New SqlConnection
+            Dim sql As String
+            cn.ConnectionString = cstring
+            sql = "UPDATE Compradores SET Firma=@Foto WHERE ID=@ID"
+            Dim com As New SqlCommand(sql, cn)
+            Dim p1 As New SqlParameter("Foto", SqlDbType.Image)
+            Dim mstream As New MemoryStream()
+            ' The image is re-encoded as JPEG here whatever format it was loaded from, so the
+            ' stored bytes are always JPEG.
+            Me.Foto.Image.Save(mstream, System.Drawing.Imaging.ImageFormat.Jpeg)
+            p1.SqlValue = mstream.GetBuffer
+            com.Parameters.Add(p1)
+            com.Parameters.AddWithValue("@ID", VarID)
+            cn.Open()
+            com.ExecuteNonQuery()
+            cn.Close()
+            MsgBox("Firma registrada con éxito.", vbInformation)
+        Catch ex As Exception
+            MsgBox(ex.ToString, vbInformation)
+        End Try
+    End Sub
+
+    Private Sub btnQuitarImg_Click(sender As Object, e As EventArgs) Handles btnQuitarImg.Click
+        ' Saving after this stores the placeholder as the signature.
+        Foto.Image = My.Resources.sin_fotos
+    End Sub
+End Class
