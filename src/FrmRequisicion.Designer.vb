@@ -1717,4 +1717,63 @@ Partial Class FrmRequisicion
 
     End Sub
 
+
+    Friend WithEvents PanelBarraTitulo As Panel
+    Friend WithEvents NoReq As TextBox
+    Friend WithEvents btnMinimizar As PictureBox
+    Friend WithEvents Capturo As TextBox
+    Friend WithEvents lblEmpresa As Label
+    Friend WithEvents btnCerrar As PictureBox
+    Friend WithEvents btnImprimir As Button
+    Friend WithEvents BtnEliminar As Button
+    Friend WithEvents BtnGrabar As Button
+    Friend WithEvents BtnNuevo As Button
+    Friend WithEvents Fecha As DateTimePicker
+    Friend WithEvents Label6 As Label
+    Friend WithEvents Proveedor As ComboBox
+    Friend WithEvents Label13 As Label
+    Friend WithEvents Label1 As Label
+    Friend WithEvents CargoA As ComboBox
+    Friend WithEvents Label5 As Label
+    Friend WithEvents Label2 As Label
+    Friend WithEvents Prioridad As ComboBox
+    Friend WithEvents Label3 As Label
+    Friend WithEvents Depto As TextBox
+    Friend WithEvents Label4 As Label
+    Friend WithEvents Label7 As Label
+    Friend WithEvents Solicitante As ComboBox
+    Friend WithEvents Label8 As Label
+    Friend WithEvents NoSKU As ComboBox
+    Friend WithEvents btnDel As Button
+    Friend WithEvents btnAdd As Button
+    Friend WithEvents Linea As TextBox
+    Friend WithEvents Importe As TextBox
+    Friend WithEvents ClavePre As TextBox
+    Friend WithEvents Udm As TextBox
+    Friend WithEvents Precio As TextBox
+    Friend WithEvents Label33 As Label
+    Friend WithEvents Cantidad As TextBox
+    Friend WithEvents Label31 As Label
+    Friend WithEvents Label36 As Label
+    Friend WithEvents Label35 As Label
+    Friend WithEvents Label28 As Label
+    Friend WithEvents Label29 As Label
+    Friend WithEvents Label30 As Label
+    Friend WithEvents Label32 As Label
+    Friend WithEvents Codigo As ComboBox
+    Friend WithEvents DGVDatos As DataGridView
+    Friend WithEvents Label9 As Label
+    Friend WithEvents NoOC As TextBox
+    Friend WithEvents Label11 As Label
+    Friend WithEvents Label10 As Label
+    Friend WithEvents NoRecep As TextBox
+    Friend WithEvents Label12 As Label
+    Friend WithEvents EstatusOC As TextBox
+    Friend WithEvents Label14 As Label
+    Friend WithEvents DiasTrans As TextBox
+    Friend WithEvents Label15 As Label
+    Friend WithEvents Label16 As Label
+    Friend WithEvents FechaOC As TextBox
+    Friend WithEvents FechaRecep As TextBox
+    Friend WithEvents btnCatSoli As PictureBox
 End Class

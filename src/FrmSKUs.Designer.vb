@@ -1466,4 +1466,63 @@ Partial Class FrmSKUs
 
     End Sub
 
+
+    Friend WithEvents PanelBarraTitulo As Panel
+    Friend WithEvents btnMinimizar As PictureBox
+    Friend WithEvents Capturo As TextBox
+    Friend WithEvents lblEmpresa As Label
+    Friend WithEvents btnCerrar As PictureBox
+    Friend WithEvents NoReg As TextBox
+    Friend WithEvents BindingSource1 As BindingSource
+    Friend WithEvents ToolTip1 As ToolTip
+    Friend WithEvents Label37 As Label
+    Friend WithEvents CboBusSKU As ComboBox
+    Friend WithEvents BtnIva8 As Button
+    Friend WithEvents FechaEnt As DateTimePicker
+    Friend WithEvents Label7 As Label
+    Friend WithEvents Id As TextBox
+    Friend WithEvents Label6 As Label
+    Friend WithEvents MonedaOC As ComboBox
+    Friend WithEvents Label22 As Label
+    Friend WithEvents Notas As TextBox
+    Friend WithEvents Label21 As Label
+    Friend WithEvents PrcIva As TextBox
+    Friend WithEvents btnIva16 As Button
+    Friend WithEvents btnIva0 As Button
+    Friend WithEvents btnSubTotal As Button
+    Friend WithEvents Label20 As Label
+    Friend WithEvents Label19 As Label
+    Friend WithEvents Label3 As Label
+    Friend WithEvents Total As TextBox
+    Friend WithEvents Iva As TextBox
+    Friend WithEvents SubTotal As TextBox
+    Friend WithEvents btnDelReg As Button
+    Friend WithEvents btnAddReg As Button
+    Friend WithEvents Label11 As Label
+    Friend WithEvents Label16 As Label
+    Friend WithEvents Label15 As Label
+    Friend WithEvents Label4 As Label
+    Friend WithEvents Label14 As Label
+    Friend WithEvents Label9 As Label
+    Friend WithEvents Label13 As Label
+    Friend WithEvents Importe As TextBox
+    Friend WithEvents Precio As TextBox
+    Friend WithEvents Udm As TextBox
+    Friend WithEvents Cantidad As TextBox
+    Friend WithEvents Linea As TextBox
+    Friend WithEvents btnImprimir As Button
+    Friend WithEvents btnHistorial As Button
+    Friend WithEvents btnCancelar As Button
+    Friend WithEvents btnGrabar As Button
+    Friend WithEvents btnNuevo As Button
+    Friend WithEvents TipoSKU As ComboBox
+    Friend WithEvents NoCotizacion As ComboBox
+    Friend WithEvents Cliente As ComboBox
+    Friend WithEvents Fecha As DateTimePicker
+    Friend WithEvents Label18 As Label
+    Friend WithEvents Label10 As Label
+    Friend WithEvents Label17 As Label
+    Friend WithEvents Label5 As Label
+    Friend WithEvents Label1 As Label
+    Friend WithEvents Direccion As TextBox
 End Class

@@ -44,8 +44,6 @@ Module ObtieneTCDOF
         Dim centenas() As String = {"", "CIENTO", "DOSCIENTOS", "TRESCIENTOS", "CUATROCIENTOS", "QUINIENTOS", "SEISCIENTOS", "SETECIENTOS", "OCHOCIENTOS", "NOVECIENTOS"}
 
         If numero = 0 Then Return "CERO"
-        ' Exactly 100 is "CIEN", while 101 to 199 use "CIENTO" from the table.
-        If numero = 100 Then Return "CIEN"
 
         Dim letras As String = ""
 
@@ -67,7 +65,8 @@ Module ObtieneTCDOF
         End If
 
         If numero >= 100 Then
-            letras &= centenas(numero \ 100) & " "
+            ' Exactly 100 is "CIEN", while 101 to 199 use "CIENTO" from the table.
+            letras &= If(numero = 100, "CIEN", centenas(numero \ 100)) & " "
             numero = numero Mod 100
         End If
 
@@ -156,7 +155,7 @@ Module ObtieneTCDOF
             Dim fechaBusquedaFinal = Date.Today.AddDays(-1).ToString("yyyy-MM-dd")
             Dim fechaBusquedaInicio = Date.Today.AddDays(-8).ToString("yyyy-MM-dd")
 
-            Dim url As String = $"https://www.banxico.org.mx/SieAPIRest/service/v1/series/SF43718/datos/{fechaBusquedaInicio}/{fechaBusquedaFinal}?token={token}&mediaType=json"
+            Dim url As String = $"{My.Settings.BanxicoUrl}/series/SF43718/datos/{fechaBusquedaInicio}/{fechaBusquedaFinal}?token={token}&mediaType=json"
 
             Dim response = Await client.GetStringAsync(url)
             Dim jsonDoc = JsonDocument.Parse(response)

@@ -1272,4 +1272,63 @@ Partial Class frmPedidos
 
     End Sub
 
+
+    Friend WithEvents PanelBarraTitulo As Panel
+    Friend WithEvents lblEmpresa As Label
+    Friend WithEvents btnCerrar As PictureBox
+    Friend WithEvents DGVArticulos As DataGridView
+    Friend WithEvents Estatus As ComboBox
+    Friend WithEvents btnImprimir As Button
+    Friend WithEvents btnCancelar As Button
+    Friend WithEvents btnGrabar As Button
+    Friend WithEvents btnNuevo As Button
+    Friend WithEvents Proveedor As ComboBox
+    Friend WithEvents Fecha As DateTimePicker
+    Friend WithEvents Label18 As Label
+    Friend WithEvents Label10 As Label
+    Friend WithEvents Label1 As Label
+    Friend WithEvents Direccion As TextBox
+    Friend WithEvents btnDelReg As Button
+    Friend WithEvents btnAddReg As Button
+    Friend WithEvents Label11 As Label
+    Friend WithEvents Label16 As Label
+    Friend WithEvents Label15 As Label
+    Friend WithEvents Label4 As Label
+    Friend WithEvents Label14 As Label
+    Friend WithEvents Label9 As Label
+    Friend WithEvents Label13 As Label
+    Friend WithEvents Importe As TextBox
+    Friend WithEvents Precio As TextBox
+    Friend WithEvents Udm As TextBox
+    Friend WithEvents Linea As TextBox
+    Friend WithEvents Descripcion As ComboBox
+    Friend WithEvents Codigo As ComboBox
+    Friend WithEvents IdReg As TextBox
+    Friend WithEvents Label6 As Label
+    Friend WithEvents Label22 As Label
+    Friend WithEvents Notas As TextBox
+    Friend WithEvents Label21 As Label
+    Friend WithEvents PrcIva As TextBox
+    Friend WithEvents btnIva16 As Button
+    Friend WithEvents btnIva0 As Button
+    Friend WithEvents btnSubTotal As Button
+    Friend WithEvents Label20 As Label
+    Friend WithEvents Label19 As Label
+    Friend WithEvents Label3 As Label
+    Friend WithEvents Total As TextBox
+    Friend WithEvents Iva As TextBox
+    Friend WithEvents SubTotal As TextBox
+    Friend WithEvents NoPedido As TextBox
+    Friend WithEvents LblEstatus As Label
+    Friend WithEvents DireccionEnv As TextBox
+    Friend WithEvents Label5 As Label
+    Friend WithEvents EnviarA As ComboBox
+    Friend WithEvents FechaEnt As DateTimePicker
+    Friend WithEvents Label7 As Label
+    Friend WithEvents btnCompradores As Button
+    Friend WithEvents Label8 As Label
+    Friend WithEvents Atencion As TextBox
+    Friend WithEvents Obs As TextBox
+    Friend WithEvents Label12 As Label
+    Friend WithEvents Label17 As Label
 End Class

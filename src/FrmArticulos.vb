@@ -1,0 +1,3 @@
+Public Class FrmArticulos
+
+End Class

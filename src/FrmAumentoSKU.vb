@@ -1,0 +1,3 @@
+Public Class FrmAumentoSKU
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmClientes
+
+End Class

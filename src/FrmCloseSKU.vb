@@ -1,0 +1,3 @@
+Public Class FrmCloseSKU
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmEntSalArt
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmExistArt
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmInventarioAJS
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmMailAviso
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmOpenSKU
+
+End Class

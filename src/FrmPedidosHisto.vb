@@ -1,0 +1,3 @@
+Public Class FrmPedidosHisto
+
+End Class

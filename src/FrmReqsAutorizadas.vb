@@ -1,0 +1,3 @@
+Public Class FrmReqsAutorizadas
+
+End Class

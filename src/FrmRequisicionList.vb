@@ -1,0 +1,3 @@
+Public Class FrmRequisicionList
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmSalidas
+
+End Class

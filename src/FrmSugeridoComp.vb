@@ -1,0 +1,3 @@
+Public Class FrmSugeridoComp
+
+End Class

@@ -1,0 +1,3 @@
+Public Class frmConfig
+
+End Class

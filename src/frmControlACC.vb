@@ -1,0 +1,3 @@
+Public Class frmControlACC
+
+End Class

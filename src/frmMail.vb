@@ -1,0 +1,3 @@
+Public Class frmMail
+
+End Class

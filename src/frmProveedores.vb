@@ -1,0 +1,3 @@
+Public Class frmProveedores
+
+End Class

@@ -1,0 +1,3 @@
+Public Class frmRecepPed
+
+End Class

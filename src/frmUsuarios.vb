@@ -1,0 +1,3 @@
+Public Class frmUsuarios
+
+End Class
