@@ -258,7 +258,7 @@ Public Class FrmAplicarP
     ''' </summary>
     Private Sub PagoIns_Leave(sender As Object, e As EventArgs) Handles PagoIns.Leave, CualBancoIns.Leave
         Dim IVal As Decimal
-        If Decimal.TryParse(PagoIns.Text, IVal) Then
+        If Decimal.TryParse(PagoIns.Text, Globalization.NumberStyles.Currency, Globalization.CultureInfo.CurrentCulture, IVal) Then
             PagoIns.Text = IVal.ToString("C2")
         Else
             PagoIns.Text = Decimal.Zero.ToString("C2")
@@ -266,7 +266,7 @@ Public Class FrmAplicarP
     End Sub
     Private Sub PagoMaq_Leave(sender As Object, e As EventArgs) Handles PagoMaq.Leave, CualBancoMaq.Leave
         Dim IVal As Decimal
-        If Decimal.TryParse(PagoMaq.Text, IVal) Then
+        If Decimal.TryParse(PagoMaq.Text, Globalization.NumberStyles.Currency, Globalization.CultureInfo.CurrentCulture, IVal) Then
             PagoMaq.Text = IVal.ToString("C2")
         Else
             PagoMaq.Text = Decimal.Zero.ToString("C2")

@@ -235,7 +235,7 @@ Public Class FrmContraRec
             End If
             If (GlobalVariables.VarClaveOK = True) Then
                 PassReg = True
-                GlobalVariables.EditRegReq = False
+                GlobalVariables.EditRegCR = False
                 LimpiarCampos(Me)
 
                 ' The grid is unbound and emptied so no lines from a previously loaded CR remain.
@@ -602,7 +602,7 @@ Public Class FrmContraRec
                 SKUs.Text = resultado.Item2
                 'Recalculamos
                 btnRecalc.PerformClick()
-                GlobalVariables.EditRegSal = False
+                GlobalVariables.EditRegCR = False
             Catch ex As Exception
                 MsgBox(ex.ToString)
             End Try

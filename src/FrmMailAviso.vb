@@ -1,3 +1,11 @@
 Public Class FrmMailAviso
 
+    Private Sub btnEnviar_Click(sender As Object, e As EventArgs) Handles btnEnviar.Click
+        If frmMail.EnviarCorreo(Para.Text, Asunto.Text, Mensaje.Text) Then Me.Close()
+    End Sub
+
+    Private Sub btnCerrar_Click(sender As Object, e As EventArgs) Handles btnCerrar.Click
+        Me.Close()
+    End Sub
+
 End Class

@@ -131,7 +131,7 @@ Public Class FrmRepUniVCxP
         saveDialog.Filter = "PDF files (.pdf)|*.pdf"
         saveDialog.FilterIndex = 2
         saveDialog.RestoreDirectory = True
-        Dim fs As New IO.FileStream("C:\LANSANOR-ERP\PDFs\CR-" & FrmContraRec.NoDoc.Text & ".pdf", IO.FileMode.Create)
+        Dim fs As New IO.FileStream("C:\LORDEREL\PDFs\CR-" & FrmContraRec.NoDoc.Text & ".pdf", IO.FileMode.Create)
         fs.Write(bytes, 0, bytes.Length)
         fs.Close()
     End Sub

@@ -723,7 +723,7 @@ Partial Public Class FrmRequisicion
 
     Private Sub btnCatTipos_Click(sender As Object, e As EventArgs) Handles btnCatTipos.Click
 
-        AbrirCatalogoUniversal("TipoReq", "Tipos de Req.", "Requisiciones", TipoReq, "TipoReq")
+        AbrirCatalogoUniversal("TipoReq", "Tipos de Req.", "Requisiciones", TipoReq, "Tipos")
 
     End Sub
 

@@ -1,3 +1,116 @@
+Imports System.Data.SqlClient
+Imports System.Runtime.InteropServices
+
 Public Class FrmRequisicionList
+
+    Dim PassReg As Boolean
+
+    <DllImport("user32.Dll", EntryPoint:="ReleaseCapture")>
+    Private Shared Sub ReleaseCapture()
+    End Sub
+
+    <DllImport("user32.Dll", EntryPoint:="SendMessage")>
+    Private Shared Sub SendMessage(ByVal hWnd As IntPtr, ByVal wMsg As Integer, ByVal wParam As Integer, ByVal lParam As Integer)
+    End Sub
+
+    ''' <summary>
+    ''' Releasing mouse capture and sending the system move command lets this borderless form be
+    ''' dragged by its title bar or the label over it.
+    ''' </summary>
+    Private Sub PanelBarraTitulo_MouseMove(sender As Object, e As MouseEventArgs) Handles PanelBarraTitulo.MouseMove, lblEmpresa.MouseMove
+        ReleaseCapture()
+        SendMessage(Me.Handle, &H112&, &HF012&, 0)
+    End Sub
+
+    Private Sub btnCerrar_Click(sender As Object, e As EventArgs) Handles btnCerrar.Click
+        Me.Close()
+    End Sub
+
+    Private Sub btnMinimizar_Click(sender As Object, e As EventArgs) Handles btnMinimizar.Click
+        Me.WindowState = FormWindowState.Minimized
+    End Sub
+
+    Private Sub FrmRequisicionList_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        CargarDGV()
+    End Sub
+
+    ''' <summary>
+    ''' The 50 highest NoReq, newest first. Id stays in the data but is hidden; AbrirFormDatos
+    ''' passes it to FrmRequisicion.
+    ''' </summary>
+    Sub CargarDGV()
+        Dim strSQL As String = "SELECT TOP 50 Id, NoReq, Fecha, Proveedor, Solicitante, Depto, NoSKU, Estatus, Moneda, Total, NoOC FROM Req ORDER BY NoReq DESC"
+        Try
+            Using conn As New SqlConnection(cstring), sDat As New SqlDataAdapter(strSQL, conn)
+                Dim sDt As New DataSet
+                sDat.Fill(sDt)
+                DGVDatos.DataSource = sDt.Tables(0)
+            End Using
+            FormatoFilas()
+        Catch ex As Exception
+            MsgBox(ex.ToString, MsgBoxStyle.Information)
+        End Try
+    End Sub
+
+    Sub FormatoFilas()
+        With DGVDatos
+            .Columns("Id").Visible = False
+            .Columns("NoReq").HeaderText = "No. Req."
+            .Columns("NoReq").Width = 75
+            .Columns("NoReq").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+            .Columns("Fecha").Width = 80
+            .Columns("Proveedor").Width = 280
+            .Columns("Solicitante").Width = 160
+            .Columns("Depto").Width = 120
+            .Columns("NoSKU").HeaderText = "No. SKU"
+            .Columns("NoSKU").Width = 90
+            .Columns("Estatus").Width = 120
+            .Columns("Moneda").HeaderText = "Móneda"
+            .Columns("Moneda").Width = 100
+            .Columns("Total").DefaultCellStyle.Format = "C2"
+            .Columns("Total").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+            .Columns("Total").Width = 90
+            .Columns("NoOC").HeaderText = "No. OC"
+            .Columns("NoOC").Width = 60
+        End With
+    End Sub
+
+    Private Sub DGVDatos_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles DGVDatos.CellContentDoubleClick
+        AbrirFormDatos()
+    End Sub
+
+    Private Sub btnEditar_Click(sender As Object, e As EventArgs) Handles btnEditar.Click
+        AbrirFormDatos()
+    End Sub
+
+    Sub AbrirFormDatos()
+        If FrmRequisicion.save = True Then
+            MsgBox("Atención! Hay una Requisición en proceso, Guarda o Cancela para continuar.", MsgBoxStyle.Information)
+            Exit Sub
+        End If
+
+        ' Once the key is accepted, later opens from this list skip FrmAcceso while it lives.
+        If PassReg = False Then
+            VarOpcion = "Requisiciones"
+            FrmAcceso.ShowDialog()
+        Else
+            VarClaveOK = True
+        End If
+
+        If VarClaveOK = True Then
+            PassReg = True
+            ' An open FrmRequisicion is closed first so that Show creates it again and its Load
+            ' reads the flag, instead of only bringing the existing window forward.
+            If CheckForm(FrmRequisicion) = True Then
+                FrmRequisicion.Close()
+            End If
+            ReqFromHist = True
+            GlobalVariables.NoReq = CInt(DGVDatos.CurrentRow.Cells("Id").Value)
+            FrmRequisicion.Show()
+            FrmMain.BtnReqElec.BackColor = Color.Goldenrod
+        Else
+            MsgBox("Contraseña incorrecta o usuario no autorizado.", MsgBoxStyle.Information, "Mensaje del Sistema")
+        End If
+    End Sub
 
 End Class

@@ -796,7 +796,7 @@ Partial Public Class FrmSKUs
                 LimpiarDet()
                 ' Totals are recomputed at 0% VAT after a line is removed.
                 btnSubTotal.PerformClick()
-                EditRegOCP = False
+                EditoRegSKU = False
 
             Catch ex As Exception
                 MsgBox(ex.ToString)
@@ -989,7 +989,7 @@ Partial Public Class FrmSKUs
             cmdDet.ExecuteNonQuery()
             cnDet.Close()
             CargarDGVDatos()
-            EditRegOCP = False
+            EditoRegSKU = False
 
             'TOTALIZO PEDIDO
             TotalizaPedido()

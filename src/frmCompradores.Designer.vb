@@ -1,30 +1,40 @@
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmCompradores
-    Inherits System.Windows.Forms.Form
+    Inherits FrmCatUniversalResponsive
 
-    <System.Diagnostics.DebuggerStepThrough()>
+    'NOTA: el Diseñador de Windows Forms necesita el siguiente procedimiento
+    'Se puede modificar usando el Diseñador de Windows Forms.  
+    'No lo modifique con el editor de código.
+    <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.DGV1 = New System.Windows.Forms.DataGridView()
+        Me.btnFirma = New System.Windows.Forms.Button()
+        Me.PanelBotones.SuspendLayout()
         Me.SuspendLayout()
         '
-        'DGV1
+        'btnFirma
         '
-        Me.DGV1.Location = New System.Drawing.Point(12, 12)
-        Me.DGV1.Name = "DGV1"
-        Me.DGV1.Size = New System.Drawing.Size(560, 300)
+        Me.btnFirma.BackColor = System.Drawing.Color.FromArgb(CType(CType(160, Byte), Integer), CType(CType(20, Byte), Integer), CType(CType(60, Byte), Integer))
+        Me.btnFirma.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.btnFirma.FlatAppearance.BorderSize = 0
+        Me.btnFirma.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnFirma.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnFirma.ForeColor = System.Drawing.Color.White
+        Me.btnFirma.Location = New System.Drawing.Point(12, 6)
+        Me.btnFirma.Name = "btnFirma"
+        Me.btnFirma.Size = New System.Drawing.Size(101, 28)
+        Me.btnFirma.TabIndex = 2
+        Me.btnFirma.Text = "Firma"
+        Me.btnFirma.UseVisualStyleBackColor = False
+        Me.PanelBotones.Controls.Add(Me.btnFirma)
         '
         'frmCompradores
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(584, 332)
-        Me.Controls.Add(Me.DGV1)
+        Me.ClientSize = New System.Drawing.Size(784, 332)
         Me.Name = "frmCompradores"
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Catálogo de Compradores"
+        Me.PanelBotones.ResumeLayout(False)
         Me.ResumeLayout(False)
-        Me.PerformLayout()
 
     End Sub
-    Friend WithEvents DGV1 As System.Windows.Forms.DataGridView
+    Friend WithEvents btnFirma As System.Windows.Forms.Button
 End Class

@@ -233,7 +233,7 @@ Partial Public Class frmPedidos
 
         If VarClaveOK = True Then
             PassReg = True
-            EditRegReq = False
+            EditRegOCP = False
             LimpiarCampos(Me)
             DGVArticulos.DataSource = Nothing
             ' DataSource is cleared before Rows.Clear because clearing rows on a data-bound grid
@@ -1098,7 +1098,7 @@ Partial Public Class frmPedidos
 
     ''' <summary>
     ''' Double-clicking the label steps the status through ABIERTA, ENVIADO MAIL, RECEPCIONADA,
-    ''' RECEPCIONADA PARCIAL, CANCELADO and back to ABIERTA; any other text is left as it is.
+    ''' RECEPCIONADA PARCIAL, CANCELADA and back to ABIERTA; any other text is left as it is.
     ''' </summary>
     Private Sub LblEstatus_DoubleClick(sender As Object, e As EventArgs) Handles LblEstatus.DoubleClick
         'Este evento es para pruebas. Se puede borrar después
@@ -1109,8 +1109,8 @@ Partial Public Class frmPedidos
         ElseIf Estatus.Text = "RECEPCIONADA" Then
             Estatus.Text = "RECEPCIONADA PARCIAL"
         ElseIf Estatus.Text = "RECEPCIONADA PARCIAL" Then
-            Estatus.Text = "CANCELADO"
-        ElseIf Estatus.Text = "CANCELADO" Then
+            Estatus.Text = "CANCELADA"
+        ElseIf Estatus.Text = "CANCELADA" Then
             Estatus.Text = "ABIERTA"
         End If
         Dim numPedido As Integer
