@@ -430,7 +430,8 @@ CREATE TABLE CxPagDet (
 -- Paid documents broken down by the order lines they paid, with the requester department.
 -- FrmGastosGral"s criteria filter on NoDoc, Pagado, FechaPago, Tipo, Proveedor, Facturas, SKUs,
 -- Moneda, BancoIns, CuentaIns, BancoMaq, CuentaMaq (all CxPag columns, one name each here),
--- RptEgresosDep ("EGRESOS-DEPTO": SELECT * FROM VwResumenPedidos WHERE ...) groups by Departamento.
+-- RptEgresosDep ("EGRESOS-DEPTO": SELECT * FROM VwResumenPedidos WHERE ...) lists Depto, NoPedido and
+-- Total (the order line's amount) per paid document.
 -- Link: FrmAplicarP stamps PedidosDet.NoDoc = CxPag.NoDoc for every order of the paid document,
 -- the department comes from PedidosDet.Email (requester mailbox) via Departamentos.email.
 CREATE VIEW VwResumenPedidos AS
@@ -470,7 +471,8 @@ SELECT
     pd.Importe,
     pd.PrecioCIva,
     pd.Email,
-    COALESCE(dep.Departamento, 'SIN DEPARTAMENTO') AS Departamento
+    pd.Importe AS Total,
+    COALESCE(dep.Departamento, 'SIN DEPARTAMENTO') AS Depto
 FROM CxPag c
 LEFT JOIN PedidosDet pd ON pd.NoDoc = c.NoDoc
 LEFT JOIN Pedidos p ON p.IdReg = pd.IdPedido

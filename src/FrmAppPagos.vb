@@ -54,14 +54,14 @@ Public Class FrmAppPagos
             cn.Open()
 
             ' Each bucket is measured back from today: a document 10 days old falls between @F15
-            ' and @F8 (Rango15), and one 40 days old falls in Rango30Mas. TotalGeneral has no date
-            ' filter, so it also counts unpaid documents scheduled after today, which the grid
-            ' does not list.
+            ' and @F8 (Rango15), and one 40 days old falls in Rango30Mas; one exactly 8 or 15 days old
+            ' counts once, in the newer bucket. TotalGeneral has no date filter, so it also counts
+            ' unpaid documents scheduled after today, which the grid does not list.
             Dim sql As String = "SELECT 
         Moneda,
         SUM(CASE WHEN FechaProg BETWEEN @F8 AND @Hoy THEN TotalDoc ELSE 0 END) AS Rango8,
-        SUM(CASE WHEN FechaProg BETWEEN @F15 AND @F8 THEN TotalDoc ELSE 0 END) AS Rango15,
-        SUM(CASE WHEN FechaProg BETWEEN @F30 AND @F15 THEN TotalDoc ELSE 0 END) AS Rango30,
+        SUM(CASE WHEN FechaProg >= @F15 AND FechaProg < @F8 THEN TotalDoc ELSE 0 END) AS Rango15,
+        SUM(CASE WHEN FechaProg >= @F30 AND FechaProg < @F15 THEN TotalDoc ELSE 0 END) AS Rango30,
         SUM(CASE WHEN FechaProg < @F30 THEN TotalDoc ELSE 0 END) AS Rango30Mas,
         SUM(TotalDoc) AS TotalGeneral
      FROM CxPag

@@ -178,7 +178,7 @@ Public Class FrmContraRec
             DGVFacturas.Columns(2).Visible = False
 
             DGVFacturas.Columns.Item("Linea").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-            DGVFacturas.Columns.Item("TotalFAc").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+            DGVFacturas.Columns.Item("TotalFac").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
             DGVFacturas.Columns.Item("TotalFac").DefaultCellStyle.Format = "C2"
             DGVFacturas.Columns.Item("NoOC").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
             DGVFacturas.Columns.Item("FechaOC").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter

@@ -8,4 +8,11 @@ Public Class FrmMailAviso
         Me.Close()
     End Sub
 
+    ''' <summary>
+    ''' Callers show and hide the form before ShowDialog; under Mono that leaves the dialog disabled.
+    ''' </summary>
+    Private Sub FrmMailAviso_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
+        If Visible Then Enabled = True
+    End Sub
+
 End Class

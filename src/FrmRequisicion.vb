@@ -1325,10 +1325,10 @@ Partial Public Class FrmRequisicion
     Private Sub AdminCompras_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles AdminCompras.KeyDown
         If e.KeyCode = Keys.Enter Then
             VarClaveOK = ObtenerClave("Admin. Compras", AdminCompras.Text)
-            varUsuarioAcceso = DLookup("Usuario", "Claves", "Clave='" & Replace(AdminCompras.Text, "'", "''") & "' and Opcion='Admin. Compras'")
-            Capturo.Text = varUsuarioAcceso
-            QryInsUpDel("UPDATE Req SET " & "Capturo ='" & Replace(Capturo.Text, "'", "''") & "'" & " WHERE NoReq=" & NoReqSql() & "")
             If VarClaveOK = True Then
+                varUsuarioAcceso = DLookup("Usuario", "Claves", "Clave='" & Replace(AdminCompras.Text, "'", "''") & "' and Opcion='Admin. Compras'")
+                Capturo.Text = varUsuarioAcceso
+                QryInsUpDel("UPDATE Req SET " & "Capturo ='" & Replace(Capturo.Text, "'", "''") & "'" & " WHERE NoReq=" & NoReqSql() & "")
                 BtnEliminar.Enabled = True
                 BtnGrabar.Enabled = True
                 btnImprimir.Enabled = True
@@ -1460,11 +1460,10 @@ Partial Public Class FrmRequisicion
             If e.KeyCode = Keys.Enter Then
 
                 VarClaveOK = ObtenerClave("Pre-Autorizar Requisiciones", ClavePre.Text)
-                varUsuarioAcceso = DLookup("Usuario", "Claves", "Clave='" & Replace(ClavePre.Text, "'", "''") & "' and Opcion='Pre-Autorizar Requisiciones'")
-                NombrePre.Text = varUsuarioAcceso
-                QryInsUpDel("UPDATE Req SET " & "NombrePre ='" & Replace(NombrePre.Text, "'", "''") & "'" & " WHERE NoReq=" & NoReqSql() & "")
-
                 If VarClaveOK = True Then
+                    varUsuarioAcceso = DLookup("Usuario", "Claves", "Clave='" & Replace(ClavePre.Text, "'", "''") & "' and Opcion='Pre-Autorizar Requisiciones'")
+                    NombrePre.Text = varUsuarioAcceso
+                    QryInsUpDel("UPDATE Req SET " & "NombrePre ='" & Replace(NombrePre.Text, "'", "''") & "'" & " WHERE NoReq=" & NoReqSql() & "")
                     CboPre.Enabled = True
                     MotivoPre.Enabled = True
                     VarActivoCorreo = True
@@ -1491,11 +1490,10 @@ Partial Public Class FrmRequisicion
             If e.KeyCode = Keys.Enter Then
 
                 VarClaveOK = ObtenerClave("Autorizar Requisiciones", ClaveAut.Text)
-                varUsuarioAcceso = DLookup("Usuario", "Claves", "Clave='" & Replace(ClaveAut.Text, "'", "''") & "' and Opcion='Autorizar Requisiciones'")
-                NombreAut.Text = varUsuarioAcceso
-                QryInsUpDel("UPDATE Req SET " & "NombreAut ='" & Replace(NombreAut.Text, "'", "''") & "'" & " WHERE NoReq=" & NoReqSql() & "")
-
                 If VarClaveOK = True Then
+                    varUsuarioAcceso = DLookup("Usuario", "Claves", "Clave='" & Replace(ClaveAut.Text, "'", "''") & "' and Opcion='Autorizar Requisiciones'")
+                    NombreAut.Text = varUsuarioAcceso
+                    QryInsUpDel("UPDATE Req SET " & "NombreAut ='" & Replace(NombreAut.Text, "'", "''") & "'" & " WHERE NoReq=" & NoReqSql() & "")
                     CboAut.Enabled = True
                     MotivoAut.Enabled = True
                     VarActivoCorreo = True

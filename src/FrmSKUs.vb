@@ -145,6 +145,8 @@ Partial Public Class FrmSKUs
 
         ' Set even when no row matches. In that case the other fields keep their cleared values.
         Id.Text = IdSKU
+        ' A line edit left unfinished on the previous SKU does not carry over to this one.
+        EditoRegSKU = False
         Dim cnn As New SqlConnection(cstring)
         Dim strcomando As String
 
@@ -1032,6 +1034,7 @@ Partial Public Class FrmSKUs
 
         If varClaveOK = True Then
             PassReg = True
+            EditoRegSKU = False
 
             Dim cn As New SqlConnection(cstring)
 
@@ -1206,11 +1209,14 @@ Partial Public Class FrmSKUs
 
     Private Sub Codigo_Validated(sender As Object, e As EventArgs) Handles Codigo.Validated
         ' The next line number is the highest Linea of this code plus one. It is recalculated each
-        ' time Codigo or Descripcion is validated.
+        ' time Codigo or Descripcion is validated, except on a line being edited, which keeps its
+        ' number so that its update finds it.
+        If EditoRegSKU Then Exit Sub
         Linea.Text = CStr(DMaxCriterio("Linea", "SKUDetalle", "IdSKU='" & Id.Text.Replace("'", "''") & "'") + 1)
     End Sub
 
     Private Sub Descripcion_Validated(sender As Object, e As EventArgs) Handles Descripcion.Validated
+        If EditoRegSKU Then Exit Sub
         Linea.Text = CStr(DMaxCriterio("Linea", "SKUDetalle", "IdSKU='" & Id.Text.Replace("'", "''") & "'") + 1)
     End Sub
 

@@ -37,4 +37,11 @@ Public Class frmMail
         Return VarEmailEstatus
     End Function
 
+    ''' <summary>
+    ''' Callers show and hide the form before ShowDialog; under Mono that leaves the dialog disabled.
+    ''' </summary>
+    Private Sub frmMail_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
+        If Visible Then Enabled = True
+    End Sub
+
 End Class

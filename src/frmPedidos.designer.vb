@@ -1124,7 +1124,7 @@ Partial Class frmPedidos
         Me.Moneda.ReadOnly = True
         Me.Moneda.Size = New System.Drawing.Size(128, 21)
         Me.Moneda.TabIndex = 32
-        Me.Moneda.Tag = "Total"
+        Me.Moneda.Tag = "Moneda"
         Me.Moneda.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'NoSKU

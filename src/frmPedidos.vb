@@ -1260,6 +1260,8 @@ Partial Public Class frmPedidos
 
         ' The lookups below run after the dialog closes, using whatever NoReq holds then.
         FrmReqsAutorizadas.ShowDialog()
+        ' Closing the list without picking one leaves no requisition to read.
+        If NoReq.Text = "" Then Exit Sub
         'Lo de abajo es para mejora la experiencia del usuario
         Me.NoSKU.Text = DLookup("NoSKU", "Req", "NoReq=" & CDbl(NoReq.Text) & "")
 

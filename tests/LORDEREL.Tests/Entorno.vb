@@ -142,6 +142,7 @@ Public Class Dialogos
     Public ReadOnly Mensajes As New List(Of String)
     Public Respuesta As DialogResult = DialogResult.OK
     Private ReadOnly Acciones As New Dictionary(Of Type, Action(Of Form))
+    Private ReadOnly Esperando As New Dictionary(Of Form, Date)
 
     Public Sub New()
         Reloj.Start()
@@ -171,6 +172,14 @@ Public Class Dialogos
                 Acciones.Remove(f.GetType())
                 ' Run after this tick returns, so a message box the action opens still gets answered.
                 f.BeginInvoke(Accion, f)
+            ElseIf f.Modal AndAlso f.Visible Then
+                ' A dialog the test did not expect is closed after a while, so the test fails
+                ' instead of waiting for ever.
+                If Not Esperando.ContainsKey(f) Then Esperando(f) = Date.Now
+                If Date.Now - Esperando(f) > TimeSpan.FromSeconds(20) Then
+                    Mensajes.Add("Sin respuesta: " & f.Name)
+                    f.Close()
+                End If
             End If
         Next
     End Sub
