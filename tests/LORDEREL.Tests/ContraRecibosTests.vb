@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' Contra-recibos from the program's start (login, the payables menu): capture with the supplier's
 ''' invoices, term and week, removing an invoice and the GENERAL split, scheduling, loading,
@@ -8,7 +6,6 @@ Imports System.Reflection
 Public Class ContraRecibosTests
 
     Private Const Prov = "PROVEEDOR CR 8000 SA DE CV"
-    Private Const Privado = BindingFlags.NonPublic Or BindingFlags.Instance
     Private Shared Datos As Boolean
 
     Public Sub New()
@@ -37,29 +34,22 @@ Public Class ContraRecibosTests
         Return CInt(DLookupNum("IdSemana", "Semanas", Criterio))
     End Function
 
-    ''' <summary>Picks an item of a combo as the user does.</summary>
+    ''' <summary>Picks an item of a combo as the user does, committing it even when it was already chosen.</summary>
     Private Shared Sub Elegir(Combo As ComboBox, Texto As String)
         Combo.SelectedIndex = -1
-        Combo.SelectedIndex = Combo.FindStringExact(Texto)
-        GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Privado).Invoke(Combo, {EventArgs.Empty})
+        Entorno.Elegir(Combo, Texto)
     End Sub
 
     ''' <summary>Double-clicks the grid row whose column holds the value.</summary>
     Private Shared Sub DobleClic(Grid As DataGridView, Columna As String, Valor As String)
         Grid.CurrentCell = Grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(Columna).Value) = Valor).Cells(Columna)
-        GetType(DataGridView).GetMethod("OnCellContentDoubleClick", Privado).Invoke(Grid, {New DataGridViewCellEventArgs(Grid.CurrentCell.ColumnIndex, Grid.CurrentCell.RowIndex)})
+        Evento(Grid, "OnCellContentDoubleClick", New DataGridViewCellEventArgs(Grid.CurrentCell.ColumnIndex, Grid.CurrentCell.RowIndex))
     End Sub
 
     ''' <summary>Logs in and opens a payables screen from the menu.</summary>
     Private Shared Sub Abrir(Boton As Button)
         Formas.FrmMain.Hide()
-        Using Login As New FrmLogin
-            Login.Show()
-            Login.txtUsuario.Text = "admin"
-            Login.txtPassword.Text = "admin"
-            Login.btnLogin.PerformClick()
-            Esperar(Function() Formas.FrmMain.Visible)
-        End Using
+        Entrar("admin", "admin").Dispose()
         Formas.FrmMain.BtnCuentasP.PerformClick()
         If Not Formas.FrmMain.PanelCxP.Visible Then Formas.FrmMain.BtnCuentasP.PerformClick()
         Boton.PerformClick()
@@ -222,7 +212,7 @@ Public Class ContraRecibosTests
             Assert.Contains(Numero, Numeros())
             Lista.bsCriterio.ComboBox.SelectedIndex = Lista.bsCriterio.ComboBox.FindStringExact("No. Factura")
             Lista.bsFiltro.Text = "FAC-8041"
-            GetType(Control).GetMethod("OnKeyDown", Privado).Invoke(Lista.bsFiltro.TextBox, {New KeyEventArgs(Keys.Enter)})
+            Evento(Lista.bsFiltro.TextBox, "OnKeyDown", New KeyEventArgs(Keys.Enter))
             Assert.Equal({Numero}, Numeros())
 
             d.Al(Of FrmRepUniHCxP)(Sub(f)

@@ -129,6 +129,31 @@ Public Module Entorno
         GetType(Control).GetMethod(Evento, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Control, {EventArgs.Empty})
     End Sub
 
+    ''' <summary>Raises a user's event on a control, e.g. "OnLeave" or "OnSelectionChangeCommitted".</summary>
+    Public Sub Evento(Control As Control, Nombre As String, Args As EventArgs)
+        Control.GetType().GetMethod(Nombre, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {Args.GetType()}, Nothing).Invoke(Control, {Args})
+    End Sub
+
+    ''' <summary>Picks an item of a combo as the user does.</summary>
+    Public Sub Elegir(Combo As ComboBox, Texto As String)
+        Combo.SelectedIndex = Combo.FindStringExact(Texto)
+        Evento(Combo, "OnSelectionChangeCommitted", EventArgs.Empty)
+    End Sub
+
+    ''' <summary>
+    ''' Logs in through a new FrmLogin as the user does; waits for the main menu, or for a message when
+    ''' the dialogs are given.
+    ''' </summary>
+    Public Function Entrar(Usuario As String, Clave As String, Optional d As Dialogos = Nothing) As FrmLogin
+        Dim Login As New FrmLogin
+        Login.Show()
+        Login.txtUsuario.Text = Usuario
+        Login.txtPassword.Text = Clave
+        Login.btnLogin.PerformClick()
+        Esperar(Function() Formas.FrmMain.Visible OrElse (d IsNot Nothing AndAlso d.Mensajes.Count > 0))
+        Return Login
+    End Function
+
 End Module
 
 ''' <summary>

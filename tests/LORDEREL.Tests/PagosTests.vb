@@ -1,5 +1,4 @@
 Imports System.Globalization
-Imports System.Reflection
 
 ''' <summary>
 ''' Payables from the main menu: applying payments (FrmAppPagos, FrmAplicarP), the paid documents
@@ -20,18 +19,8 @@ Public Class PagosTests
     ''' <summary>Logs in as admin and leaves the main menu on screen.</summary>
     Private Shared Sub Entrar()
         Using d As New Dialogos
-            Dim Login As New FrmLogin
-            Login.Show()
-            Login.txtUsuario.Text = "admin"
-            Login.txtPassword.Text = "admin"
-            Login.btnLogin.PerformClick()
-            Esperar(Function() Formas.FrmMain.Visible)
+            Entorno.Entrar("admin", "admin")
         End Using
-    End Sub
-
-    ''' <summary>Raises a user's event on a control, e.g. "OnLeave" or "OnSelectionChangeCommitted".</summary>
-    Private Shared Sub Evento(Control As Control, Nombre As String, Args As EventArgs)
-        Control.GetType().GetMethod(Nombre, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {Args.GetType()}, Nothing).Invoke(Control, {Args})
     End Sub
 
     ''' <summary>Picks a search field in the navigator and presses Enter in the filter box.</summary>

@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' Purchase orders as the buyer works them, from the main menu into frmPedidos: a new order with
 ''' the supplier's and the ship-to addresses, an authorised requisition pulled in, saved, found
@@ -36,12 +34,6 @@ Public Class PedidosTests
     Private Shared Sub Requisicion(NoReq As Integer)
         QryInsUpDel("INSERT INTO Req (NoReq, Capturo, Estatus, Proveedor, Solicitante, Depto, NoSKU, Cliente, Moneda, SubTotal, PrcIVA, Iva, Total, Ordenada) VALUES (" & NoReq & ", 'admin', 'AUTORIZADA', '" & Prov & "', 'LUIS ORTIZ', 'ALMACEN', 'INS-12000', 'CLIENTE DEMO SA DE CV', 'PESOS - MXN', 1000, 0.16, 160, 1160, 0)")
         QryInsUpDel("INSERT INTO ReqDet (IdReq, NoReq, Linea, Codigo, Descripcion, UDM, Cantidad, Precio, Importe) VALUES (0, " & NoReq & ", 1, 'VAR-" & NoReq & "', 'VARILLA " & NoReq & "', 'PZA', 4, 250, 1000)")
-    End Sub
-
-    ''' <summary>The user's pick in a combo's list.</summary>
-    Private Shared Sub Elegir(Combo As ComboBox, Texto As String)
-        Combo.SelectedIndex = Combo.FindStringExact(Texto)
-        GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Combo, {EventArgs.Empty})
     End Sub
 
     ''' <summary>Compras > Orden de Compra in the main menu.</summary>

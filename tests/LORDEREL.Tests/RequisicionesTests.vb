@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' Requisitions (FrmRequisicion) as the user works them: capture and save, load, print, duplicate
 ''' and delete, the purchasing-admin and authorisation keys with their mails, and the rules they
@@ -15,14 +13,8 @@ Public Class RequisicionesTests
         VarEmail = "admin@lorderel.local"
     End Sub
 
-    ''' <summary>Picks the item as the user does (the combo's SelectionChangeCommitted).</summary>
-    Private Shared Sub Elegir(Combo As ComboBox, Texto As String)
-        Combo.SelectedIndex = Combo.FindStringExact(Texto)
-        GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Combo, {EventArgs.Empty})
-    End Sub
-
     Private Shared Sub Tecla(Control As Control, Tecla As Keys)
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Control, {New KeyEventArgs(Tecla)})
+        Evento(Control, "OnKeyDown", New KeyEventArgs(Tecla))
     End Sub
 
     ''' <summary>Types the key in the field and presses Enter.</summary>
@@ -80,7 +72,7 @@ Public Class RequisicionesTests
     ''' <summary>Double-clicks the grid line to bring it back into the line fields.</summary>
     Private Shared Sub EditarLinea(f As FrmRequisicion, Fila As Integer)
         f.DGVDatos.CurrentCell = f.DGVDatos.Rows(Fila).Cells("Codigo")
-        GetType(DataGridView).GetMethod("OnCellContentDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.DGVDatos, {New DataGridViewCellEventArgs(2, Fila)})
+        Evento(f.DGVDatos, "OnCellContentDoubleClick", New DataGridViewCellEventArgs(2, Fila))
     End Sub
 
     Private Shared Function Lineas(f As FrmRequisicion) As String
@@ -95,12 +87,7 @@ Public Class RequisicionesTests
     Public Sub NuevaDesdeElMenuSeCapturaYSeGuarda()
         NuevoSKU("INS-7601", 10000)
         Using d As New Dialogos
-            Dim Login As New FrmLogin
-            Login.Show()
-            Login.txtUsuario.Text = "admin"
-            Login.txtPassword.Text = "admin"
-            Login.btnLogin.PerformClick()
-            Esperar(Function() Formas.FrmMain.Visible)
+            Entrar("admin", "admin")
             Formas.FrmMain.BtnCompras.PerformClick()
             Formas.FrmMain.BtnReqElec.PerformClick()
             Dim f = Formas.FrmRequisicion

@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' SKUs from the main menu: a new SKU is captured, saved, found, printed, mailed and deleted in
 ''' FrmSKUs, with the key, required fields and status locks they rest on; the history lists,
@@ -10,11 +8,6 @@ Public Class SKUsTests
     Public Sub New()
         Entorno.Iniciar()
         VarEmail = "admin@lorderel.local"
-    End Sub
-
-    ''' <summary>Raises a control's protected On... event as the user's action does.</summary>
-    Private Shared Sub Evento(Control As Control, Nombre As String, Args As EventArgs)
-        Control.GetType().GetMethod(Nombre, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {Args.GetType()}, Nothing).Invoke(Control, {Args})
     End Sub
 
     ''' <summary>Opens FrmSKUs from the main menu, as the user does.</summary>

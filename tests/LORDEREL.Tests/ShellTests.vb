@@ -8,16 +8,6 @@ Public Class ShellTests
         IO.File.WriteAllLines(Tasas, {Date.Today.AddDays(-1).ToString("yyyy-MM-dd") & ";18.2500"})
     End Sub
 
-    Private Shared Function Entrar(Usuario As String, Clave As String, d As Dialogos) As FrmLogin
-        Dim Login As New FrmLogin
-        Login.Show()
-        Login.txtUsuario.Text = Usuario
-        Login.txtPassword.Text = Clave
-        Login.btnLogin.PerformClick()
-        Esperar(Function() Formas.FrmMain.Visible OrElse d.Mensajes.Count > 0)
-        Return Login
-    End Function
-
     <Fact>
     Public Sub LoginCorrectoAbreElMenuConUsuarioNivelYCorreo()
         Using d As New Dialogos
