@@ -49,7 +49,12 @@ Module ObtieneTCDOF
 
         If numero >= 1000000 Then
             Dim millones As Long = numero \ 1000000
-            letras &= NumeroALetras(millones) & " MILLONES "
+            ' A millions count of 1 is written "UN MILLÓN", not "UNO MILLONES".
+            If millones = 1 Then
+                letras &= "UN MILLÓN "
+            Else
+                letras &= NumeroALetras(millones) & " MILLONES "
+            End If
             numero = numero Mod 1000000
         End If
 

@@ -3,6 +3,8 @@ Public Class ImporteConLetraTests
     <Fact>
     Public Sub PesosLlevanCentavosYMN()
         Assert.Equal("MIL DOSCIENTOS TREINTA Y CUATRO PESOS 56/100 M.N.", ObtieneTCDOF.ImporteConLetra(1234.56D, "Pesos - MXN "))
+        Assert.Equal("UN MILLÓN PESOS 00/100 M.N.", ObtieneTCDOF.ImporteConLetra(1000000D, "PESOS - MXN"))
+        Assert.Equal("UN MILLÓN QUINIENTOS MIL PESOS 00/100 M.N.", ObtieneTCDOF.ImporteConLetra(1500000D, "PESOS - MXN"))
     End Sub
 
     <Fact>
