@@ -91,6 +91,7 @@ Public Class FrmLogin
     End Sub
 
     Private Sub FrmLogin_Load(sender As Object, e As EventArgs) Handles Me.Load
+        DobleClicMono.Unir()
         Dim sRegistro As String
         Dim datoRegistro() As String
         Dim serv As String

@@ -42,8 +42,7 @@ Public Class ContraRecibosTests
 
     ''' <summary>Double-clicks the grid row whose column holds the value.</summary>
     Private Shared Sub DobleClic(Grid As DataGridView, Columna As String, Valor As String)
-        Grid.CurrentCell = Grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(Columna).Value) = Valor).Cells(Columna)
-        Evento(Grid, "OnCellContentDoubleClick", New DataGridViewCellEventArgs(Grid.CurrentCell.ColumnIndex, Grid.CurrentCell.RowIndex))
+        Entorno.DobleClic(Grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(Columna).Value) = Valor).Cells(Columna))
     End Sub
 
     ''' <summary>Logs in and opens a payables screen from the menu.</summary>
@@ -68,6 +67,22 @@ Public Class ContraRecibosTests
         Next
         CR.Moneda.SelectedItem = "PESOS - MXN"
         Return CR
+    End Function
+
+    ''' <summary>
+    ''' Captures and saves a GENERAL contra-recibo with the invoices, closes the screen and opens the
+    ''' saved one again through the search.
+    ''' </summary>
+    Private Shared Function Guardado(d As Dialogos, ParamArray Facturas() As String) As FrmContraRec
+        Dim CR = Capturar(d, "GENERAL", Prov, Facturas)
+        Dim Numero = CR.NoDoc.Text
+        CR.btnGrabar.PerformClick()
+        Clic(CR.btnCerrar)
+        Esperar(Function() Not CheckForm(CR))
+        Abrir(Formas.FrmMain.BtnContraR)
+        d.Clave("1234")
+        Elegir(Formas.FrmContraRec.CboBusCR, Numero & "-" & Prov)
+        Return Formas.FrmContraRec
     End Function
 
     Private Shared Function Estatus(Factura As String) As String
@@ -116,16 +131,8 @@ Public Class ContraRecibosTests
         Semana(Date.Today.AddDays(15))
         Dim Texto = ""
         Using d As New Dialogos
-            Dim CR = Capturar(d, "GENERAL", Prov, "FAC-8011")
+            Dim CR = Guardado(d, "FAC-8011")
             Dim Numero = CR.NoDoc.Text
-            CR.btnGrabar.PerformClick()
-            Clic(CR.btnCerrar)
-            Esperar(Function() Not CheckForm(CR))
-
-            Abrir(Formas.FrmMain.BtnContraR)
-            CR = Formas.FrmContraRec
-            d.Clave("1234")
-            Elegir(CR.CboBusCR, Numero & "-" & Prov)
             Assert.Equal({Numero, "PROGRAMADO", "FAC-8011", 1250.ToString("C2")}, {CR.NoDoc.Text, CR.Estatus.Text, CR.Facturas.Text, CR.TotalDoc.Text})
 
             d.Al(Of FrmRepUniVCxP)(Sub(f)
@@ -147,6 +154,26 @@ Public Class ContraRecibosTests
             Assert.Equal({0, 0}, {DCount("*", "CxPag", "NoDoc=" & Numero), DCount("*", "CxPagDet", "NoDoc=" & Numero)})
             Assert.Equal("DISPONIBLE", Estatus("FAC-8011"))
             Assert.Equal(1, DCount("*", "Bitacora", "Accion='Eliminar CR' AND Detalle LIKE '%NoDoc: " & Numero & " %'"))
+        End Using
+        Cerrar()
+    End Sub
+
+    <Fact>
+    Public Sub DobleClicQuitaFacturaDeContraReciboGuardado()
+        Recepcion("FAC-8051", "GEN-8001", 700)
+        Recepcion("FAC-8052", "GEN-8001", 300)
+        Semana(Date.Today.AddDays(15))
+        Using d As New Dialogos
+            Dim CR = Guardado(d, "FAC-8051", "FAC-8052")
+            Dim Numero = CR.NoDoc.Text
+            DobleClic(CR.DGVFacturas, "NoFactura", "FAC-8051")
+            Assert.Equal({"1", "FAC-8051"}, {CR.Linea.Text, CR.NoFactura.Text})
+            d.Respuesta = DialogResult.Yes
+            CR.btnDelReg.PerformClick()
+            Assert.Equal({"FAC-8052", 300.ToString("C2")}, {CR.Facturas.Text, CR.TotalDoc.Text})
+            Assert.Equal({"1 FAC-8052"}, QryConsulta("SELECT Linea, NoFactura FROM CxPagDet WHERE NoDoc=" & Numero).Tables(0).Rows.Cast(Of DataRow)().Select(Function(r) r("Linea") & " " & r("NoFactura")))
+            CR.btnGrabar.PerformClick()
+            Assert.Equal(300, DLookupNum("TotalDoc", "CxPag", "NoDoc=" & Numero))
         End Using
         Cerrar()
     End Sub

@@ -134,6 +134,23 @@ Public Module Entorno
         Control.GetType().GetMethod(Nombre, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {Args.GetType()}, Nothing).Invoke(Control, {Args})
     End Sub
 
+    ''' <summary>
+    ''' Double-clicks a grid's cell the way Mono delivers a user's double-click: once the program has
+    ''' gone idle, with the pointer over the cell, the grid takes a press, a release, a second press
+    ''' and a release.
+    ''' </summary>
+    Public Sub DobleClic(Celda As DataGridViewCell)
+        Application.RaiseIdle(EventArgs.Empty)
+        Dim Grid = Celda.DataGridView
+        Dim Area = Grid.GetCellDisplayRectangle(Celda.ColumnIndex, Celda.RowIndex, False)
+        Dim Punto As New Point(Area.X + Area.Width \ 2, Area.Y + Area.Height \ 2)
+        Cursor.Position = Grid.PointToScreen(Punto)
+        Dim WndProc = GetType(Control).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance)
+        For Each Mensaje In {&H201, &H202, &H203, &H202}
+            WndProc.Invoke(Grid, {Message.Create(Grid.Handle, Mensaje, IntPtr.Zero, New IntPtr(Punto.Y << 16 Or Punto.X))})
+        Next
+    End Sub
+
     ''' <summary>Picks an item of a combo as the user does.</summary>
     Public Sub Elegir(Combo As ComboBox, Texto As String)
         Combo.SelectedIndex = Combo.FindStringExact(Texto)

@@ -71,8 +71,7 @@ Public Class RequisicionesTests
 
     ''' <summary>Double-clicks the grid line to bring it back into the line fields.</summary>
     Private Shared Sub EditarLinea(f As FrmRequisicion, Fila As Integer)
-        f.DGVDatos.CurrentCell = f.DGVDatos.Rows(Fila).Cells("Codigo")
-        Evento(f.DGVDatos, "OnCellContentDoubleClick", New DataGridViewCellEventArgs(2, Fila))
+        DobleClic(f.DGVDatos.Rows(Fila).Cells("Codigo"))
     End Sub
 
     Private Shared Function Lineas(f As FrmRequisicion) As String
