@@ -24,14 +24,22 @@ Public Class FrmCatUniversalResponsive
 
     ''' <summary>
     ''' The command builder writes the INSERT and UPDATE for Guardar; the key (an IDENTITY) is left to
-    ''' the database.
+    ''' the database. Under Mono a grid bound to a data source can't take a row the user adds, so the
+    ''' grid holds the table's rows unbound, each tagged with its DataRow, and Guardar copies them back.
     ''' </summary>
     Public Sub CargarDGV1()
         Adaptador = New SqlDataAdapter("SELECT * FROM " & Tabla, cstring)
         Dim Comandos As New SqlCommandBuilder(Adaptador)
         Datos = New DataTable
         Adaptador.Fill(Datos)
-        DGV1.DataSource = Datos
+        DGV1.Rows.Clear()
+        DGV1.Columns.Clear()
+        For Each Columna As DataColumn In Datos.Columns
+            DGV1.Columns.Add(Columna.ColumnName, Columna.ColumnName)
+        Next
+        For Each Registro As DataRow In Datos.Rows
+            DGV1.Rows(DGV1.Rows.Add(Registro.ItemArray)).Tag = Registro
+        Next
         DGV1.Columns(0).ReadOnly = True
     End Sub
 
@@ -53,7 +61,15 @@ Public Class FrmCatUniversalResponsive
     ''' </summary>
     Private Sub btnGuardar_Click(sender As Object, e As EventArgs) Handles btnGuardar.Click
         DGV1.EndEdit()
-        BindingContext(Datos).EndCurrentEdit()
+        ' A row the user added has no DataRow yet; only the values that changed are written.
+        For Each Renglon As DataGridViewRow In DGV1.Rows
+            If Renglon.IsNewRow Then Continue For
+            Dim Registro As DataRow = If(Renglon.Tag, Datos.Rows.Add())
+            For Each Columna As DataColumn In Datos.Columns
+                Dim Valor = If(Renglon.Cells(Columna.Ordinal).Value, DBNull.Value)
+                If Not Registro(Columna).Equals(Valor) Then Registro(Columna) = Valor
+            Next
+        Next
         Adaptador.Update(Datos)
         CargarDGV1()
     End Sub

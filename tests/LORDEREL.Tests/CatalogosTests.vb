@@ -26,10 +26,12 @@ Public Class CatalogosTests
     Public Sub TipoAgregadoEnElCatalogoQuedaEnLaRequisicion()
         Dim f As New FrmRequisicion
         f.Show()
+        Dim Clave As Object = Nothing
         Using d As New Dialogos
             d.Al(Of FrmCatUniversalResponsive)(Sub(c)
-                                                    CType(c.DGV1.DataSource, DataTable).Rows.Add(Nothing, "ARRENDAMIENTO")
+                                                    Teclear(c.DGV1.Rows(c.DGV1.NewRowIndex).Cells("Tipos"), "ARRENDAMIENTO")
                                                     c.btnGuardar.PerformClick()
+                                                    Clave = Fila(c, "Tipos", "ARRENDAMIENTO").Cells("Id").Value
                                                     c.DGV1.CurrentCell = Fila(c, "Tipos", "ARRENDAMIENTO").Cells(0)
                                                     c.btnSeleccionar.PerformClick()
                                                 End Sub)
@@ -37,6 +39,34 @@ Public Class CatalogosTests
         End Using
         Assert.Contains("ARRENDAMIENTO", f.TipoReq.Items.Cast(Of String)())
         Assert.Equal("ARRENDAMIENTO", f.TipoReq.Text)
+        Assert.Equal(DLookupNum("Id", "TipoReq", "Tipos='ARRENDAMIENTO'"), CDbl(Clave))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub TipoEditadoSeGuardaYUnaFilaAMediasNoSeGuarda()
+        Dim f As New FrmRequisicion
+        f.Show()
+        Dim Tipos As New List(Of String)
+        Using d As New Dialogos
+            d.Al(Of FrmCatUniversalResponsive)(Sub(c)
+                                                    Teclear(Fila(c, "Tipos", "HERRAMIENTAS").Cells("Tipos"), "HERRAMIENTA MENOR")
+                                                    c.btnGuardar.PerformClick()
+                                                    Teclear(c.DGV1.Rows(c.DGV1.NewRowIndex).Cells("Tipos"), "A MEDIAS", False)
+                                                    Clic(c.btnCerrar)
+                                                End Sub)
+            Clic(f.btnCatTipos)
+            d.Al(Of FrmCatUniversalResponsive)(Sub(c)
+                                                    Tipos.AddRange(c.DGV1.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells("Tipos").Value)))
+                                                    Clic(c.btnCerrar)
+                                                End Sub)
+            Clic(f.btnCatTipos)
+        End Using
+        Dim Guardados = QryConsulta("SELECT Tipos FROM TipoReq").Tables(0).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToList()
+        Assert.Equal(Guardados, Tipos)
+        Assert.Contains("HERRAMIENTA MENOR", Guardados)
+        Assert.DoesNotContain("HERRAMIENTAS", Guardados)
+        Assert.DoesNotContain("A MEDIAS", Guardados)
         f.Close()
     End Sub
 

@@ -151,6 +151,18 @@ Public Module Entorno
         Next
     End Sub
 
+    ''' <summary>
+    ''' Types into a grid's cell as the user does: the cell becomes current and its editing control
+    ''' takes the text; the edit ends unless Terminar is False. A grid's new row is Rows(NewRowIndex).
+    ''' </summary>
+    Public Sub Teclear(Celda As DataGridViewCell, Texto As String, Optional Terminar As Boolean = True)
+        Dim Grid = Celda.DataGridView
+        Grid.CurrentCell = Celda
+        Grid.BeginEdit(True)
+        Grid.EditingControl.Text = Texto
+        If Terminar Then Grid.EndEdit()
+    End Sub
+
     ''' <summary>Picks an item of a combo as the user does.</summary>
     Public Sub Elegir(Combo As ComboBox, Texto As String)
         Combo.SelectedIndex = Combo.FindStringExact(Texto)

@@ -229,7 +229,7 @@ Public Class RequisicionesTests
         Using d As New Dialogos
             Dim f = Cargada(d, "PENDIENTE", "INS-12000", 1)
             d.Al(Of FrmCatUniversalResponsive)(Sub(c)
-                                                    CType(c.DGV1.DataSource, DataTable).Rows.Add(Nothing, "FUERA DE TIEMPO")
+                                                    Teclear(c.DGV1.Rows(c.DGV1.NewRowIndex).Cells("Concepto"), "FUERA DE TIEMPO")
                                                     c.btnGuardar.PerformClick()
                                                     c.DGV1.CurrentCell = c.DGV1.Rows.Cast(Of DataGridViewRow)().First(Function(r) "FUERA DE TIEMPO".Equals(r.Cells("Concepto").Value)).Cells(0)
                                                     c.btnSeleccionar.PerformClick()
