@@ -3,8 +3,9 @@ Imports System.Reflection
 ''' <summary>
 ''' Under Mono a double-click on a grid cell raises the grid's CellDoubleClick (from its
 ''' OnDoubleClick) but never CellContentDoubleClick, which the screens act on; on Windows both
-''' come. Joined when the program starts: each time the program goes idle, every grid of the open
-''' forms gets its CellDoubleClick passed on to its CellContentDoubleClick handlers, once.
+''' come. FrmLogin, the form the program starts with, joins it when it loads: from then on, each
+''' time the program goes idle, every grid of the open forms gets its CellDoubleClick passed on to
+''' its CellContentDoubleClick handlers, once.
 ''' </summary>
 Module DobleClicMono
 
