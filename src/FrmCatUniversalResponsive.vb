@@ -61,7 +61,12 @@ Public Class FrmCatUniversalResponsive
     ''' </summary>
     Private Sub btnGuardar_Click(sender As Object, e As EventArgs) Handles btnGuardar.Click
         DGV1.EndEdit()
-        ' A row the user added has no DataRow yet; only the values that changed are written.
+        ' A row the user deleted from the grid is deleted from the table, a row the user added has no
+        ' DataRow yet, and only the values that changed are written.
+        Dim Listados = DGV1.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Tag).ToList()
+        For Each Registro In Datos.Rows.Cast(Of DataRow)().Where(Function(r) Not Listados.Contains(r)).ToList()
+            Registro.Delete()
+        Next
         For Each Renglon As DataGridViewRow In DGV1.Rows
             If Renglon.IsNewRow Then Continue For
             Dim Registro As DataRow = If(Renglon.Tag, Datos.Rows.Add())

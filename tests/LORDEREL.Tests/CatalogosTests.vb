@@ -44,13 +44,15 @@ Public Class CatalogosTests
     End Sub
 
     <Fact>
-    Public Sub TipoEditadoSeGuardaYUnaFilaAMediasNoSeGuarda()
+    Public Sub TiposEditadoYBorradoSeGuardanYUnaFilaAMediasNo()
         Dim f As New FrmRequisicion
         f.Show()
         Dim Tipos As New List(Of String)
         Using d As New Dialogos
             d.Al(Of FrmCatUniversalResponsive)(Sub(c)
                                                     Teclear(Fila(c, "Tipos", "HERRAMIENTAS").Cells("Tipos"), "HERRAMIENTA MENOR")
+                                                    Fila(c, "Tipos", "SERVICIOS").Selected = True
+                                                    Evento(c.DGV1, "OnKeyDown", New KeyEventArgs(Keys.Delete))
                                                     c.btnGuardar.PerformClick()
                                                     Teclear(c.DGV1.Rows(c.DGV1.NewRowIndex).Cells("Tipos"), "A MEDIAS", False)
                                                     Clic(c.btnCerrar)
@@ -66,6 +68,7 @@ Public Class CatalogosTests
         Assert.Equal(Guardados, Tipos)
         Assert.Contains("HERRAMIENTA MENOR", Guardados)
         Assert.DoesNotContain("HERRAMIENTAS", Guardados)
+        Assert.DoesNotContain("SERVICIOS", Guardados)
         Assert.DoesNotContain("A MEDIAS", Guardados)
         f.Close()
     End Sub
