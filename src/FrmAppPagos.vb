@@ -124,6 +124,8 @@ Public Class FrmAppPagos
             Dim ds As New DataSet
 
             da.Fill(ds)
+            ' Mono would keep an old position past the end of a shorter list.
+            BindingSource1.Position = 0
             BindingSource1.DataSource = ds.Tables(0).DefaultView
             BindingNavigator1.BindingSource = BindingSource1
             DGVDatos.DataSource = BindingSource1
@@ -292,6 +294,8 @@ Public Class FrmAppPagos
             Dim ds As New DataSet
 
             da.Fill(ds)
+            ' Mono would keep an old position past the end of a shorter list.
+            BindingSource1.Position = 0
             BindingSource1.DataSource = ds.Tables(0).DefaultView
             BindingNavigator1.BindingSource = BindingSource1
             DGVDatos.DataSource = BindingSource1

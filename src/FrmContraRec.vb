@@ -168,6 +168,8 @@ Public Class FrmContraRec
             Dim da As New SqlDataAdapter(cmd)
             Dim Ds As New DataSet()
             da.Fill(Ds)
+            ' Mono would keep an old position past the end of a shorter list.
+            BindingSource1.Position = 0
             BindingSource1.DataSource = Ds.Tables(0).DefaultView
             DGVFacturas.DataSource = BindingSource1
 

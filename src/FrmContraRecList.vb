@@ -74,6 +74,8 @@ Public Class FrmContraRecList
             ds = New DataSet()
 
             da.Fill(ds)
+            ' Mono would keep an old position past the end of a shorter list.
+            BindingSource1.Position = 0
             BindingSource1.DataSource = ds.Tables(0).DefaultView
             BindingNavigator1.BindingSource = BindingSource1
             DGVDatos.DataSource = BindingSource1
@@ -258,6 +260,8 @@ Public Class FrmContraRecList
             ds = New DataSet()
 
             da.Fill(ds)
+            ' Mono would keep an old position past the end of a shorter list.
+            BindingSource1.Position = 0
             BindingSource1.DataSource = ds.Tables(0).DefaultView
             BindingNavigator1.BindingSource = BindingSource1
             DGVDatos.DataSource = BindingSource1
@@ -409,6 +413,8 @@ Public Class FrmContraRecList
             ds = New DataSet()
 
             da.Fill(ds)
+            ' Mono would keep an old position past the end of a shorter list.
+            BindingSource1.Position = 0
             BindingSource1.DataSource = ds.Tables(0).DefaultView
             BindingNavigator1.BindingSource = BindingSource1
             DGVDatos.DataSource = BindingSource1

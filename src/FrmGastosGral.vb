@@ -58,6 +58,8 @@ Public Class FrmGastosGral
                 da.Fill(ds)
                 ' The navigator shares this BindingSource, so its position and count follow the
                 ' grid.
+                ' Mono would keep an old position past the end of a shorter list.
+                BindingSource1.Position = 0
                 BindingSource1.DataSource = ds.Tables(0).DefaultView
                 BindingNavigator1.BindingSource = BindingSource1
                 DGVDatos.DataSource = BindingSource1
@@ -225,6 +227,8 @@ Public Class FrmGastosGral
                 da = New SqlDataAdapter(cmd)
                 ds = New DataSet
                 da.Fill(ds)
+                ' Mono would keep an old position past the end of a shorter list.
+                BindingSource1.Position = 0
                 BindingSource1.DataSource = ds.Tables(0).DefaultView
                 BindingNavigator1.BindingSource = BindingSource1
                 DGVDatos.DataSource = BindingSource1

@@ -561,6 +561,8 @@ Partial Public Class FrmRequisicion
 
             da.Fill(ds)
 
+            ' Mono would keep an old position past the end of a shorter list.
+            BindingSource1.Position = 0
             BindingSource1.DataSource = ds.Tables(0).DefaultView
 
             DGVDatos.DataSource = BindingSource1

@@ -483,6 +483,8 @@ Partial Public Class FrmSKUs
             da.Fill(ds)
             'Ahora le damos algunas propiedades al DataGridView:
             'Llenamos el BindingSource
+            ' Mono would keep an old position past the end of a shorter list.
+            BindingSource1.Position = 0
             BindingSource1.DataSource = ds.Tables(0).DefaultView
             'Llenamos el DataGridView
             DGVArticulos.DataSource = BindingSource1

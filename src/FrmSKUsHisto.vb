@@ -80,6 +80,8 @@ Public Class FrmSKUsHisto
 
             ' Each load binds the view of a new DataSet, and BindingNavigator1 and the grid are
             ' pointed at BindingSource1 again every time.
+            ' Mono would keep an old position past the end of a shorter list.
+            BindingSource1.Position = 0
             BindingSource1.DataSource = sDt.Tables(0).DefaultView
 
             BindingNavigator1.BindingSource = BindingSource1
@@ -348,6 +350,8 @@ Public Class FrmSKUsHisto
             Ds = New DataSet
             Adp.Fill(Ds)
 
+            ' Mono would keep an old position past the end of a shorter list.
+            BindingSource1.Position = 0
             BindingSource1.DataSource = Ds.Tables(0).DefaultView
 
             BindingNavigator1.BindingSource = BindingSource1

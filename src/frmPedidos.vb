@@ -435,6 +435,8 @@ Partial Public Class frmPedidos
             Dim adaptador As New SqlDataAdapter(command)
             Dim dataset As New DataSet
             adaptador.Fill(dataset)
+            ' Mono would keep an old position past the end of a shorter list.
+            BindingSource1.Position = 0
             BindingSource1.DataSource = dataset.Tables(0).DefaultView
             DGVArticulos.DataSource = BindingSource1
             ' Columns are hidden by position, which depends on the column order returned by Select

@@ -216,6 +216,31 @@ Public Class SKUsTests
     End Sub
 
     <Fact>
+    Public Sub BorrarLaUltimaPartidaDejaLaListaUsable()
+        Dim NoReg = SKUPropio("INS-97460", "CLIENTE SKU 7460")
+        For Linea = 2 To 3
+            QryInsUpDel("INSERT INTO SKUDetalle (IdSKU, NoRegSKU, Linea, Codigo, Descripcion, Udm, Cantidad, Precio, Importe) VALUES (" & DLookup("Id", "SKUMaster", "NoReg=" & NoReg) & ", " & NoReg & ", " & Linea & ", 'C-" & Linea & "', 'PARTIDA " & Linea & "', 'PZA', 1, 10, 10)")
+        Next
+        Dim SKU = Abrir()
+        Using d As New Dialogos
+            d.Clave("1234")
+            SKU.CboBusSKU.SelectedValue = "INS-97460"
+            Evento(SKU.CboBusSKU, "OnSelectionChangeCommitted", EventArgs.Empty)
+            d.Respuesta = DialogResult.Yes
+            ' The user double-clicks the last line and deletes it, twice; then the one left.
+            For Each Fila In {2, 1, 0}
+                DobleClic(SKU.DGVArticulos.Rows(Fila).Cells("Codigo"))
+                Evento(SKU.DGVArticulos, "OnCellContentDoubleClick", New DataGridViewCellEventArgs(4, Fila))
+                If Fila > 0 Then SKU.btnDelReg.PerformClick()
+            Next
+            Assert.Equal({"Seguro(a) de eliminar la partida actual?", "Atención! Partida eliminada exitosamente."}, d.Mensajes.Distinct())
+            Assert.Equal({"1", "PARTIDA INS-97460"}, {SKU.Linea.Text, SKU.Descripcion.Text})
+            Assert.False(SKU.DGVArticulos.Columns(0).Visible)
+        End Using
+        Cerrar(SKU)
+    End Sub
+
+    <Fact>
     Public Sub HistorialFiltraImprimeYAbreElSKU()
         SKUPropio("INS-97450", "CLIENTE SKU 7450")
         SKUPropio("INS-97451", "CLIENTE SKU 7451")
