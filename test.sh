@@ -10,9 +10,10 @@ clases=$(sed -n 's/^Public Class \([A-Za-z]*Tests\)$/LORDEREL.Tests.\1/p' *.vb)
 cd bin/Release/net48
 # The runner sits beside the program, which finds its reports under Application.StartupPath.
 cp ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/* .
-# One X server for every runner; it writes its display number once it takes connections.
+# One X server for every runner; it writes its display number once it takes connections, and
+# -noreset keeps it from resetting, and refusing a runner, when the one before lets go.
 pantalla=$(mktemp)
-Xvfb -displayfd 5 -screen 0 1280x1024x24 5>"$pantalla" 2>/dev/null &
+Xvfb -displayfd 5 -noreset -screen 0 1280x1024x24 5>"$pantalla" 2>/dev/null &
 trap "kill $! 2>/dev/null; rm -f $pantalla" EXIT
 for _ in $(seq 600); do [ -s "$pantalla" ] && break; sleep 0.1; done
 export DISPLAY=:$(cat "$pantalla")
