@@ -128,6 +128,8 @@ Public Class FrmContraRec
             cnn.Close()
         Catch ex As Exception
             MsgBox(ex.ToString, vbCritical)
+        Finally
+            cnn.Dispose()
         End Try
     End Sub
 
@@ -274,8 +276,8 @@ Public Class FrmContraRec
                     btnImprimir.Enabled = False
                     btnEliminar.Enabled = True
                     btnMail.Enabled = False
-                    ' While save is True, closing the form and Nuevo are refused until this CR is
-                    ' saved or cancelled.
+                    ' While save is True, closing the form, Nuevo and loading another CR are refused
+                    ' until this CR is saved or cancelled.
                     save = True
                     Tipo.Focus()
                 Catch ex As Exception
@@ -575,7 +577,7 @@ Public Class FrmContraRec
         Pregunta = MsgBox("Seguro(a) de eliminar la factura actual?", MsgBoxStyle.YesNo, "Mensaje del Sistema")
         If (Pregunta = vbYes) Then
             'Eliminamos la partida de la base de datos
-            Dim varSQLDel As String = "DELETE FROM CxPagDet WHERE NoDoc=@NoDoc AND Linea=@Linea"
+            Dim varSQLDel As String = "UPDATE RecepPed SET EstatusCR='DISPONIBLE' WHERE EXISTS (SELECT 1 FROM CxPagDet d WHERE d.NoFactura=RecepPed.NoFactura AND d.Proveedor=RecepPed.Proveedor AND d.NoSKU=RecepPed.NoSKU AND d.NoDoc=@NoDoc AND d.Linea=@Linea); DELETE FROM CxPagDet WHERE NoDoc=@NoDoc AND Linea=@Linea"
             Try
                 Dim cnn As New SqlConnection(GlobalVariables.cstring)
                 Dim cmd As New SqlCommand(varSQLDel, cnn)
@@ -690,7 +692,7 @@ Public Class FrmContraRec
 
                 Dim varSQLupdate As String = "UPDATE CxPag SET Capturo=@Capturo, NoDoc=@NoDoc, Fecha=@Fecha, Tipo=@Tipo, Proveedor=@Proveedor, FechaProg=@FechaProg, Semana=@Semana, Elaboro=@Elaboro, Estatus=@Estatus, Facturas=@Facturas, SKUs=@SKUs, NumFacts=@NumFacts, TotalDoc=@TotalDoc, TotalMaq=@TotalMaq, TotalIns=@TotalIns, Moneda=@Moneda, Notas=@Notas WHERE IDReg =@IdReg"
                 Try
-                    Dim cnn As New SqlConnection(GlobalVariables.cstring)
+                    Using cnn As New SqlConnection(GlobalVariables.cstring)
                     Dim cmd As New SqlCommand(varSQLupdate, cnn)
                     cnn.Open()
                     cmd.Parameters.AddWithValue("@Capturo", Capturo.Text)
@@ -717,6 +719,7 @@ Public Class FrmContraRec
                     cmd.Parameters.AddWithValue("@IdReg", IdReg.Text)
                     cmd.ExecuteNonQuery()
                     cnn.Close()
+                    End Using
                     save = False
                     LimpiarDet()
                     'Cambiamos el estatus de las recepciones
@@ -975,7 +978,8 @@ Public Class FrmContraRec
         If (e.KeyCode = Keys.Return) Then
             ' The combo text is "NoDoc-Proveedor", and the part before the first hyphen is the CR
             ' number, e.g. "125-PROVEEDOR" gives 125.
-            Dim VarNumeroDoc As String = CInt(CboBusCR.Text.Split("-")(0))
+            Dim VarNumeroDoc As Integer
+            If Not Integer.TryParse(CboBusCR.Text.Split("-")(0), VarNumeroDoc) Then Exit Sub
             CargaForm(VarNumeroDoc)
         End If
     End Sub
@@ -1094,6 +1098,10 @@ Public Class FrmContraRec
     ''' access password first.
     ''' </summary>
     Sub CargaForm(ByVal VarNumeroDoc As Integer)
+        If (save) Then
+            MsgBox("Atención! Hay un CR en proceso, Guarda o Cancela para continuar.", MsgBoxStyle.Information)
+            Exit Sub
+        End If
         If (PassReg = False) Then
             GlobalVariables.VarOpcion = "Contra Recibos"
             FrmAcceso.ShowDialog()
@@ -1155,6 +1163,8 @@ Public Class FrmContraRec
                 cnn.Close()
             Catch ex As Exception
                 MsgBox(ex.ToString, vbCritical)
+            Finally
+                cnn.Dispose()
             End Try
         Else
             MsgBox("Contraseña incorrecta o usuario no autorizado", vbInformation, "Mensaje del Sistema")

@@ -119,6 +119,9 @@ Public Class ContraRecibosTests
 
             CR.btnGrabar.PerformClick()
             Assert.Equal("Atención! Documento programado con éxito.", d.Mensajes.Last())
+            CR.btnNuevo.PerformClick()
+            Elegir(CR.CboBusCR, Siguiente & "-" & Prov)
+            Assert.Equal({"Atención! Hay un CR en proceso, Guarda o Cancela para continuar.", CStr(Siguiente + 1)}, {d.Mensajes.Last(), CR.NoDoc.Text})
         End Using
         Assert.Equal({"PROGRAMADO", CStr(Sem), "500", "FAC-8002"}, {DLookup("Estatus", "CxPag", "NoDoc=" & Siguiente), CStr(DLookupNum("Semana", "CxPag", "NoDoc=" & Siguiente)), CStr(DLookupNum("TotalDoc", "CxPag", "NoDoc=" & Siguiente)), DLookup("Facturas", "CxPag", "NoDoc=" & Siguiente)})
         Assert.Equal({"DISPONIBLE", "PROCESADO"}, {Estatus("FAC-8001"), Estatus("FAC-8002")})
@@ -172,6 +175,7 @@ Public Class ContraRecibosTests
             CR.btnDelReg.PerformClick()
             Assert.Equal({"FAC-8052", 300.ToString("C2")}, {CR.Facturas.Text, CR.TotalDoc.Text})
             Assert.Equal({"1 FAC-8052"}, QryConsulta("SELECT Linea, NoFactura FROM CxPagDet WHERE NoDoc=" & Numero).Tables(0).Rows.Cast(Of DataRow)().Select(Function(r) r("Linea") & " " & r("NoFactura")))
+            Assert.Equal({"DISPONIBLE", "PROCESADO"}, {Estatus("FAC-8051"), Estatus("FAC-8052")})
             CR.btnGrabar.PerformClick()
             Assert.Equal(300, DLookupNum("TotalDoc", "CxPag", "NoDoc=" & Numero))
         End Using
