@@ -232,6 +232,7 @@ Public Class FrmContraRecList
                 varReporteConsulta = 1
             End If
         Catch ex As Exception
+            MsgBox(ex.ToString)
 
         End Try
     End Sub
