@@ -23,8 +23,10 @@ Public Class FrmFirmaBuyers
     End Sub
     Private Sub btnBuscImg_Click(sender As Object, e As EventArgs) Handles btnBuscImg.Click
         If OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
-            ' Image.FromFile keeps the chosen file locked while the image is in use.
-            Foto.Image = Image.FromFile(OpenFileDialog1.FileName)
+            ' The file is read into memory so it is not kept locked while the image is in use.
+            Dim anterior As Image = Foto.Image
+            Foto.Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(OpenFileDialog1.FileName)))
+            If anterior IsNot Nothing Then anterior.Dispose()
             ' Zoom fits the picked image inside the box, unlike the placeholder's centred layout.
             Foto.SizeMode = PictureBoxSizeMode.Zoom
         End If
@@ -36,7 +38,7 @@ Public Class FrmFirmaBuyers
             Dim nveImage = CType(Foto.Image, Image)
             nveImage.Save(stream, Foto.Image.RawFormat)
             Dim foto1 As Byte() = stream.GetBuffer()
-            Dim cn As New SqlConnection
+            Using cn As New SqlConnection
             Dim sql As String
             cn.ConnectionString = cstring
             sql = "UPDATE Compradores SET Firma=@Foto WHERE ID=@ID"
@@ -46,12 +48,13 @@ Public Class FrmFirmaBuyers
             ' The image is re-encoded as JPEG here whatever format it was loaded from, so the
             ' stored bytes are always JPEG.
             Me.Foto.Image.Save(mstream, System.Drawing.Imaging.ImageFormat.Jpeg)
-            p1.SqlValue = mstream.GetBuffer
+            p1.SqlValue = mstream.ToArray()
             com.Parameters.Add(p1)
             com.Parameters.AddWithValue("@ID", VarID)
             cn.Open()
             com.ExecuteNonQuery()
             cn.Close()
+            End Using
             MsgBox("Firma registrada con éxito.", vbInformation)
         Catch ex As Exception
             MsgBox(ex.ToString, vbInformation)
