@@ -10,10 +10,12 @@ Public Class FrmGastosGral
         ' The form has no border, so pressing on the title bar panel or its label asks Windows to
         ' start a move: ReleaseCapture drops the mouse capture, then WM_SYSCOMMAND (&H112) with
         ' SC_MOVE plus HTCAPTION (&HF012) hands the drag to the system.
+        If e.Button <> MouseButtons.Left Then Exit Sub
         ReleaseCapture()
         SendMessage(Me.Handle, &H112&, &HF012&, 0)
     End Sub
     Private Sub lblEmpresa_MouseMove(sender As Object, e As MouseEventArgs) Handles lblEmpresa.MouseMove
+        If e.Button <> MouseButtons.Left Then Exit Sub
         ReleaseCapture()
         SendMessage(Me.Handle, &H112&, &HF012&, 0)
     End Sub
@@ -74,6 +76,8 @@ Public Class FrmGastosGral
             Catch ex As Exception
                 'Si hay error, despliega el Mensaje
                 MsgBox(ex.ToString)
+            Finally
+                .Dispose()
             End Try
         End With
     End Sub
@@ -241,6 +245,8 @@ Public Class FrmGastosGral
             Catch ex As Exception
                 'Si hay error, despliega el Mensaje
                 MsgBox(ex.ToString)
+            Finally
+                .Dispose()
             End Try
         End With
     End Sub
