@@ -8,21 +8,25 @@ Public Class FrmLogin
     End Sub
 
     Private Sub FrmLogin_MouseMove(sender As Object, e As MouseEventArgs) Handles Me.MouseMove
+        If e.Button <> MouseButtons.Left Then Exit Sub
         ReleaseCapture()
         SendMessage(Handle, &H112&, &HF012&, 0)
     End Sub
 
     Private Sub TitleBar_MouseMove(sender As Object, e As MouseEventArgs) Handles TitleBar.MouseMove
+        If e.Button <> MouseButtons.Left Then Exit Sub
         ReleaseCapture()
         SendMessage(Handle, &H112&, &HF012&, 0)
     End Sub
 
     Private Sub Label5_MouseMove(sender As Object, e As MouseEventArgs) Handles Label5.MouseMove
+        If e.Button <> MouseButtons.Left Then Exit Sub
         ReleaseCapture()
         SendMessage(Handle, &H112&, &HF012&, 0)
     End Sub
 
     Private Sub PictureBox2_MouseMove(sender As Object, e As MouseEventArgs) Handles PictureBox2.MouseMove
+        If e.Button <> MouseButtons.Left Then Exit Sub
         ReleaseCapture()
         SendMessage(Handle, &H112&, &HF012&, 0)
     End Sub
@@ -48,14 +52,16 @@ Public Class FrmLogin
     Sub Acceso()
 
         Dim cn As New SqlConnection(cstring)
+        Dim SEC As SqlCommand = Nothing
+        Dim dr As SqlDataReader = Nothing
 
         Dim query As String = "select * from Usuarios where usuario=@usuario COLLATE SQL_Latin1_General_CP1_CS_AS and  password=@password COLLATE SQL_Latin1_General_CP1_CS_AS"
         Try
-            Dim SEC As New SqlCommand(query, cn)
+            SEC = New SqlCommand(query, cn)
             SEC.Parameters.AddWithValue("@usuario", txtUsuario.Text)
             SEC.Parameters.AddWithValue("@password", txtPassword.Text)
             cn.Open()
-            Dim dr As SqlDataReader = SEC.ExecuteReader
+            dr = SEC.ExecuteReader
             If dr.HasRows Then
                 dr.Read()
                 VarUsuario = dr("usuario")
@@ -74,12 +80,12 @@ Public Class FrmLogin
                 MsgBox("Usuario o Contraseña Inválidos.", MsgBoxStyle.Information, "Mensaje del Sistema")
             End If
 
-            dr.Close()
-            SEC.Dispose()
-            cn.Close()
-
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Critical)
+        Finally
+            If dr IsNot Nothing Then dr.Close()
+            If SEC IsNot Nothing Then SEC.Dispose()
+            cn.Close()
         End Try
 
     End Sub
