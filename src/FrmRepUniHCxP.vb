@@ -55,6 +55,7 @@ Public Class FrmRepUniHCxP
                     Exit Sub
             End Select
 
+            Try
             dbConn.Open()
 
             If varSql.Trim <> "" Then
@@ -67,7 +68,9 @@ Public Class FrmRepUniHCxP
                 dbAdpt.Fill(dtstLista)
             End If
 
+            Finally
             dbConn.Close()
+            End Try
 
             With RPVDatos.LocalReport
                 .DataSources.Clear()
