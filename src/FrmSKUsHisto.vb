@@ -16,6 +16,7 @@ Public Class FrmSKUsHisto
     ''' dragged by its title bar.
     ''' </summary>
     Private Sub PanelBarraTitulo_MouseMove(sender As Object, e As MouseEventArgs) Handles PanelBarraTitulo.MouseMove
+        If e.Button <> MouseButtons.Left Then Exit Sub
         ReleaseCapture()
         SendMessage(Me.Handle, &H112&, &HF012&, 0)
     End Sub
@@ -98,6 +99,8 @@ Public Class FrmSKUsHisto
 
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Information)
+        Finally
+            conn.Dispose()
         End Try
 
     End Sub
@@ -366,6 +369,8 @@ Public Class FrmSKUsHisto
 
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Information)
+        Finally
+            conn.Dispose()
         End Try
     End Sub
 
@@ -427,6 +432,7 @@ Public Class FrmSKUsHisto
     Dim PassReg As Boolean
 
     Sub AbrirFormDatos()
+        If DGVDatos.CurrentRow Is Nothing Then Exit Sub
         ' Opening is refused while FrmSKUs.save is True, as the message explains.
         If FrmSKUs.save = True Then
             MsgBox("Atención! Hay un Registro de SKU en proceso, Guarda o Cancela para continuar.", MsgBoxStyle.Information)

@@ -267,6 +267,11 @@ Public Class SKUsTests
             Histo.DGVDatos.CurrentCell = Histo.DGVDatos.Rows(0).Cells("NoSKU")
             Histo.btnEditar.PerformClick()
             Assert.Empty(d.Mensajes)
+            Histo.bsFiltro.Text = "NADIE"
+            Evento(Histo.bsFiltro.TextBox, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+            Assert.Empty(SKUs())
+            Histo.btnEditar.PerformClick()
+            Assert.Empty(d.Mensajes)
         End Using
         Esperar(Function() CheckForm(Formas.FrmSKUs) AndAlso Formas.FrmSKUs IsNot SKU)
         Assert.Equal({"INS-97450", "ABIERTO"}, {Formas.FrmSKUs.NoSKU.Text, Formas.FrmSKUs.EstatusSKU.Text})
