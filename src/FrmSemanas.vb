@@ -8,6 +8,7 @@ Public Class FrmSemanas
     Private Shared Sub SendMessage(ByVal hWnd As IntPtr, ByVal wMsg As Integer, ByVal wParam As Integer, ByVal lParam As Integer)
     End Sub
     Private Sub PanelBarraTitulo_MouseMove(sender As Object, e As MouseEventArgs) Handles PanelBarraTitulo.MouseMove
+        If e.Button <> MouseButtons.Left Then Exit Sub
         ReleaseCapture()
         SendMessage(Handle, &H112&, &HF012&, 0)
     End Sub
@@ -67,6 +68,7 @@ Public Class FrmSemanas
                 Desde.Enabled = False
                 Hasta.Enabled = False
             Catch ex As Exception
+                MessageBox.Show(ex.Message)
             End Try
         End If
     End Sub
