@@ -24,10 +24,12 @@ Public Class frmRepUniHMan
     End Sub
 
     Private Sub lblEncabezado_MouseMove(sender As Object, e As MouseEventArgs) Handles lblEncabezado.MouseMove
+        If e.Button <> MouseButtons.Left Then Exit Sub
         ReleaseCapture()
         SendMessage(Me.Handle, 274, 61458, 0)
     End Sub
     Private Sub PanelBarraTitulo_MouseMove(sender As Object, e As MouseEventArgs) Handles PanelBarraTitulo.MouseMove
+        If e.Button <> MouseButtons.Left Then Exit Sub
         ReleaseCapture()
         SendMessage(Me.Handle, 274, 61458, 0)
     End Sub
@@ -68,6 +70,7 @@ Public Class frmRepUniHMan
 
             'Ejecuto las consultas para llenar los DataSets a partir de las Querys obtenidas del SWITCH
             oConn.Open()
+            Try
 
             'Lleno el DataSet Principal con el SELECT principal que obtuve en el SWITCH
             If sqlQuery <> "" Then
@@ -84,7 +87,9 @@ Public Class frmRepUniHMan
             End If
 
 
-            oConn.Close()
+            Finally
+                oConn.Close()
+            End Try
 
             'SE GENERA EL REPORTE
             With RPVDatos.LocalReport
