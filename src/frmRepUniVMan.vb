@@ -67,6 +67,7 @@ Public Class frmRepUniVMan
 
             'Ejecuto las consultas para llenar los DataSets a partir de las Querys obtenidas del SWITCH
             oConn.Open()
+            Try
 
             'Lleno el DataSet Principal con el SELECT principal que obtuve en el SWITCH
             If sqlQueryPrLine <> "" Then
@@ -88,7 +89,9 @@ Public Class frmRepUniVMan
 
             End If
 
-            oConn.Close()
+            Finally
+                oConn.Close()
+            End Try
 
             'SE GENERA EL REPORTE
             With RPVDatos.LocalReport
