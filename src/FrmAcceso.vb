@@ -15,6 +15,7 @@ Public Class FrmAcceso
     End Sub
 
     Private Sub PanelBarraTitulo_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles PanelBarraTitulo.MouseMove
+        If e.Button <> MouseButtons.Left Then Exit Sub
         ReleaseCapture()
         SendMessage(Me.Handle, &H112&, &HF012&, 0)
     End Sub

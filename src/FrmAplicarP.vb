@@ -19,6 +19,7 @@ Public Class FrmAplicarP
 
 #Region "Eventos Form"
     Private Sub PanelBarraTitulo_MouseMove(sender As Object, e As MouseEventArgs) Handles PanelBarraTitulo.MouseMove
+        If e.Button <> MouseButtons.Left Then Exit Sub
         ReleaseCapture()
         SendMessage(Me.Handle, 274, 61458, 0)
     End Sub
@@ -27,6 +28,7 @@ Public Class FrmAplicarP
     ''' handler.
     ''' </summary>
     Private Sub lblEmpresa_MouseMove(sender As Object, e As MouseEventArgs) Handles lblEmpresa.MouseMove
+        If e.Button <> MouseButtons.Left Then Exit Sub
         ReleaseCapture()
         SendMessage(Me.Handle, 274, 61458, 0)
     End Sub

@@ -13,6 +13,7 @@ Public Class FrmAppPagos
     Private Sub PanelBarraTitulo_MouseMove(sender As Object, e As MouseEventArgs) Handles PanelBarraTitulo.MouseMove
         ' The form has no border or native title bar. Releasing the mouse capture first lets the
         ' system command sent next start a window drag from this panel.
+        If e.Button <> MouseButtons.Left Then Exit Sub
         ReleaseCapture()
         SendMessage(Me.Handle, &H112&, &HF012&, 0)
     End Sub
@@ -22,6 +23,7 @@ Public Class FrmAppPagos
     ''' The label covers part of the title bar, so it starts the same drag.
     ''' </summary>
     Private Sub lblEmpresa_MouseMove(sender As Object, e As MouseEventArgs) Handles lblEmpresa.MouseMove
+        If e.Button <> MouseButtons.Left Then Exit Sub
         ReleaseCapture()
         SendMessage(Me.Handle, &H112&, &HF012&, 0)
     End Sub

@@ -16,6 +16,7 @@ Public Class FrmCloseSKU
     End Sub
 
     Private Sub PanelBarraTitulo_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles PanelBarraTitulo.MouseMove, lblEmpresa.MouseMove
+        If e.Button <> MouseButtons.Left Then Exit Sub
         ReleaseCapture()
         SendMessage(Me.Handle, &H112&, &HF012&, 0)
     End Sub

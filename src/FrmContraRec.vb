@@ -29,10 +29,12 @@ Public Class FrmContraRec
     Private Sub PanelBarraTitulo_MouseMove(sender As Object, e As MouseEventArgs) Handles PanelBarraTitulo.MouseMove
         ' The form has no border, so dragging the title bar or its label is how it is moved. Mouse
         ' capture is released first so the window can take over the drag.
+        If e.Button <> MouseButtons.Left Then Exit Sub
         ReleaseCapture()
         SendMessage(Handle, &H112&, &HF012&, 0)
     End Sub
     Private Sub lblEmpresa_MouseMove(sender As Object, e As MouseEventArgs) Handles lblEmpresa.MouseMove
+        If e.Button <> MouseButtons.Left Then Exit Sub
         ReleaseCapture()
         SendMessage(Handle, &H112&, &HF012&, 0)
     End Sub

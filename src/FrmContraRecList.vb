@@ -14,12 +14,14 @@ Public Class FrmContraRecList
     Private Shared Sub SendMessage(ByVal hWnd As IntPtr, ByVal wMsg As Integer, ByVal wParam As Integer, ByVal lParam As Integer)
     End Sub
     Private Sub PanelBarraTitulo_MouseMove(sender As Object, e As MouseEventArgs) Handles PanelBarraTitulo.MouseMove
+        If e.Button <> MouseButtons.Left Then Exit Sub
         ReleaseCapture()
         ' &H112 is WM_SYSCOMMAND and &HF012 asks for a move by the caption. The capture is
         ' released first so that Windows can take over the drag on this borderless form.
         SendMessage(Handle, &H112&, &HF012, 0)
     End Sub
     Private Sub lblEmpresa_MouseMove(sender As Object, e As MouseEventArgs) Handles lblEmpresa.MouseMove
+        If e.Button <> MouseButtons.Left Then Exit Sub
         ReleaseCapture()
         SendMessage(Handle, &H112&, &HF012, 0)
     End Sub

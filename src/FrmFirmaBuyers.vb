@@ -9,12 +9,14 @@ Public Class FrmFirmaBuyers
     Private Shared Sub SendMessage(ByVal hWnd As IntPtr, ByVal wMsg As Integer, ByVal wParam As Integer, ByVal lParam As Integer)
     End Sub
     Private Sub Label1_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Label1.MouseMove
+        If e.Button <> MouseButtons.Left Then Exit Sub
         ReleaseCapture()
         ' Releasing capture first and sending WM_SYSCOMMAND with the move code starts the system's
         ' own window drag, so the borderless form moves as if its title bar were grabbed.
         SendMessage(Me.Handle, &H112, &HF012, 0)
     End Sub
     Private Sub Panel2_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Panel2.MouseMove
+        If e.Button <> MouseButtons.Left Then Exit Sub
         ReleaseCapture()
         SendMessage(Me.Handle, &H112, &HF012, 0)
     End Sub

@@ -2,27 +2,31 @@ Partial Public Class FrmMain
     Inherits System.Windows.Forms.Form
 
     Private Sub PanelBarraTitulo_MouseMove(sender As Object, e As MouseEventArgs) Handles PanelBarraTitulo.MouseMove
-        ' Any mouse movement over this control starts a window drag. Capture is released first so
-        ' the system can take over the mouse. WM_SYSCOMMAND (&H112) with &HF012 then moves the
-        ' form the way dragging a title bar does.
+        ' Moving the mouse with the left button down over this control starts a window drag.
+        ' Capture is released first so the system can take over the mouse. WM_SYSCOMMAND (&H112)
+        ' with &HF012 then moves the form the way dragging a title bar does.
+        If e.Button <> MouseButtons.Left Then Exit Sub
         ReleaseCapture()
         SendMessage(Handle, &H112&, &HF012&, 0)
     End Sub
 
     Private Sub lblEmpresa_MouseMove(sender As Object, e As MouseEventArgs) Handles lblEmpresa.MouseMove
         ' Same drag-to-move as the title bar, so the company label also moves the window.
+        If e.Button <> MouseButtons.Left Then Exit Sub
         ReleaseCapture()
         SendMessage(Handle, &H112&, &HF012&, 0)
     End Sub
 
     Private Sub PictureBox2_MouseMove_1(sender As Object, e As MouseEventArgs) Handles PictureBox2.MouseMove
         ' Same drag-to-move as the title bar, for the logo picture.
+        If e.Button <> MouseButtons.Left Then Exit Sub
         ReleaseCapture()
         SendMessage(Handle, &H112&, &HF012&, 0)
     End Sub
 
     Private Sub PanelLogo_MouseMove(sender As Object, e As MouseEventArgs) Handles PanelLogo.MouseMove
         ' Same drag-to-move as the title bar, for the logo panel.
+        If e.Button <> MouseButtons.Left Then Exit Sub
         ReleaseCapture()
         SendMessage(Handle, &H112&, &HF012&, 0)
     End Sub

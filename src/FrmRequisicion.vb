@@ -135,6 +135,7 @@ Partial Public Class FrmRequisicion
     'Deshabilita el Boton cerrar
 
     Private Sub PanelBarraTitulo_MouseMove(sender As Object, e As MouseEventArgs) Handles PanelBarraTitulo.MouseMove
+        If e.Button <> MouseButtons.Left Then Exit Sub
         ReleaseCapture()
         ' &H112 is WM_SYSCOMMAND and &HF012 is SC_MOVE (&HF010) plus HTCAPTION (2), so Windows
         ' runs its own drag loop as if the caption bar were grabbed. The ReleaseCapture call must
@@ -147,6 +148,7 @@ Partial Public Class FrmRequisicion
     ''' window.
     ''' </summary>
     Private Sub lblEmpresa_MouseMove(sender As Object, e As MouseEventArgs) Handles lblEmpresa.MouseMove
+        If e.Button <> MouseButtons.Left Then Exit Sub
         ReleaseCapture()
         SendMessage(Me.Handle, &H112&, &HF012&, 0)
     End Sub

@@ -88,6 +88,7 @@ Partial Public Class FrmSKUs
     End Sub
 
     Private Sub PanelBarraTitulo_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles PanelBarraTitulo.MouseMove
+        If e.Button <> MouseButtons.Left Then Exit Sub
         ReleaseCapture()
         ' WM_SYSCOMMAND with SC_MOVE plus the caption hit code starts the system move loop, so the
         ' borderless form can be dragged by this panel. ReleaseCapture must come first so the
@@ -96,6 +97,7 @@ Partial Public Class FrmSKUs
 
     End Sub
     Private Sub lblEmpresa_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles lblEmpresa.MouseMove
+        If e.Button <> MouseButtons.Left Then Exit Sub
         ReleaseCapture()
         SendMessage(Me.Handle, &H112&, &HF012&, 0)
 

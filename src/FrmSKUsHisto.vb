@@ -25,6 +25,7 @@ Public Class FrmSKUsHisto
     ''' Same drag behaviour, because the label covers part of the title bar.
     ''' </summary>
     Private Sub lblEmpresa_MouseMove(sender As Object, e As MouseEventArgs) Handles lblEmpresa.MouseMove
+        If e.Button <> MouseButtons.Left Then Exit Sub
         ReleaseCapture()
         SendMessage(Me.Handle, &H112&, &HF012&, 0)
     End Sub

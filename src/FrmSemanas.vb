@@ -14,10 +14,12 @@ Public Class FrmSemanas
     End Sub
 
     Private Sub lblEmpresa_MouseMove(sender As Object, e As MouseEventArgs) Handles lblEmpresa.MouseMove
+        If e.Button <> MouseButtons.Left Then Exit Sub
         ReleaseCapture()
         SendMessage(Handle, &H112&, &HF012&, 0)
     End Sub
     Private Sub FrmSemanas_MouseMove(sender As Object, e As MouseEventArgs) Handles Me.MouseMove
+        If e.Button <> MouseButtons.Left Then Exit Sub
         ReleaseCapture()
         SendMessage(Handle, &H112&, &HF012&, 0)
     End Sub

@@ -15,6 +15,7 @@ Public Class frmAccesoConfig
     '******************
 
     Private Sub PanelBarraTitulo_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles PanelBarraTitulo.MouseMove
+        If e.Button <> MouseButtons.Left Then Exit Sub
         ReleaseCapture()
         ' Releasing mouse capture and sending WM_SYSCOMMAND hands the drag to Windows as a window
         ' move.
@@ -22,6 +23,7 @@ Public Class frmAccesoConfig
     End Sub
 
     Private Sub frmAcceso_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles Me.MouseMove
+        If e.Button <> MouseButtons.Left Then Exit Sub
         ReleaseCapture()
         SendMessage(Me.Handle, &H112&, &HF012&, 0)
     End Sub

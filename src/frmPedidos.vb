@@ -91,6 +91,7 @@ Partial Public Class frmPedidos
 
 
     Private Sub PanelBarraTitulo_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PanelBarraTitulo.MouseMove
+        If e.Button <> MouseButtons.Left Then Exit Sub
         ReleaseCapture()
         ' 0x112 is WM_SYSCOMMAND and 0xF012 asks Windows to move the window as if its caption were
         ' dragged. ReleaseCapture must run first so the system can take over the mouse. This lets
@@ -98,6 +99,7 @@ Partial Public Class frmPedidos
         SendMessage(Me.Handle, &H112, &HF012, 0)
     End Sub
     Private Sub lblEmpresa_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblEmpresa.MouseMove
+        If e.Button <> MouseButtons.Left Then Exit Sub
         ReleaseCapture()
         SendMessage(Me.Handle, &H112, &HF012, 0)
     End Sub
