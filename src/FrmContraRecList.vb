@@ -321,6 +321,7 @@ Public Class FrmContraRecList
     End Sub
     
     Sub AbrirFormDatos()
+        If DGVDatos.CurrentRow Is Nothing Then Exit Sub
         'SE ENVIA EL NUMERO DE CR SELECCIONADO AL FORMULARIO EDITAR
         If FrmContraRec.save Then
             MsgBox("Atención! Hay un CR, Guarda o Cancela para continuar.", vbInformation + vbOKOnly)

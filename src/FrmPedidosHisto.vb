@@ -87,6 +87,7 @@ Public Class FrmPedidosHisto
     End Sub
 
     Sub AbrirFormDatos()
+        If DGVDatos.CurrentRow Is Nothing Then Exit Sub
         If frmPedidos.save = True Then
             MsgBox("Atención! Hay una Orden de Compra en proceso, Guarda o Cancela para continuar.", MsgBoxStyle.Information)
             Exit Sub

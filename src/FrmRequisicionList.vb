@@ -85,6 +85,7 @@ Public Class FrmRequisicionList
     End Sub
 
     Sub AbrirFormDatos()
+        If DGVDatos.CurrentRow Is Nothing Then Exit Sub
         If FrmRequisicion.save = True Then
             MsgBox("Atención! Hay una Requisición en proceso, Guarda o Cancela para continuar.", MsgBoxStyle.Information)
             Exit Sub
