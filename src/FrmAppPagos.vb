@@ -144,6 +144,8 @@ Public Class FrmAppPagos
             cmd = Nothing
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Information)
+        Finally
+            cn.Dispose()
         End Try
     End Sub
 
@@ -313,6 +315,8 @@ Public Class FrmAppPagos
             cmd = Nothing
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Information)
+        Finally
+            cn.Dispose()
         End Try
     End Sub
 

@@ -89,6 +89,8 @@ Public Class FrmContraRecList
             cmd = Nothing
         Catch ex As Exception
             MsgBox(ex.ToString)
+        Finally
+            conn.Dispose()
         End Try
     End Sub
 
@@ -276,6 +278,8 @@ Public Class FrmContraRecList
             cmd = Nothing
         Catch ex As Exception
             MsgBox(ex.ToString)
+        Finally
+            conn.Dispose()
         End Try
     End Sub
 
@@ -430,6 +434,8 @@ Public Class FrmContraRecList
             cmd = Nothing
         Catch ex As Exception
             MsgBox(ex.ToString)
+        Finally
+            conn.Dispose()
         End Try
     End Sub
 

@@ -61,6 +61,7 @@ Public Class FrmRepUniVCxP
                     MessageBox.Show("Tipo de reporte no válido.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Return
             End Select
+            Try
             cn.Open()
             If SQLCen <> "" Then
                 da = New SqlDataAdapter(New SqlCommand(SQLCen, cn))
@@ -75,7 +76,9 @@ Public Class FrmRepUniVCxP
                 da.Fill(dsSub2)
             End If
 
+            Finally
             cn.Close()
+            End Try
             With RPVDatos.LocalReport
                 .DataSources.Clear()
                 .ReportPath = Report
