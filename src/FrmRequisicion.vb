@@ -294,6 +294,8 @@ Partial Public Class FrmRequisicion
 
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Critical)
+        Finally
+            conn.Dispose()
         End Try
     End Sub
 
@@ -1236,6 +1238,8 @@ Partial Public Class FrmRequisicion
 
             Catch ex As Exception
                 MsgBox(ex.ToString, MsgBoxStyle.Critical)
+            Finally
+                cnn.Dispose()
             End Try
         Else
             MsgBox("Contraseña incorrecta o usuario no autorizado", vbInformation, "Mensaje del Sistema")

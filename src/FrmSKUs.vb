@@ -243,6 +243,8 @@ Partial Public Class FrmSKUs
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Critical,)
 
+        Finally
+            cnn.Dispose()
         End Try
 
     End Sub
@@ -1143,6 +1145,8 @@ Partial Public Class FrmSKUs
             Catch ex As Exception
                 MsgBox(ex.ToString, vbCritical)
 
+            Finally
+                cn.Dispose()
             End Try
         Else
             MsgBox("Contraseña incorrecta o usuario no autorizado", vbInformation, "Mensaje del Sistema")

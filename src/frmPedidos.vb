@@ -209,6 +209,8 @@ Partial Public Class frmPedidos
             Conexion.Close()
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Critical)
+        Finally
+            Conexion.Dispose()
         End Try
     End Sub
     Public Sub BloquearOC(ByVal Bloquear As Boolean)
@@ -1239,6 +1241,8 @@ Partial Public Class frmPedidos
 
             Catch ex As Exception
                 MsgBox(ex.ToString, MsgBoxStyle.Critical)
+            Finally
+                connection.Dispose()
             End Try
         Else
             'Se negó el acceso de inicio a la aplicación, finalizamos
