@@ -199,6 +199,8 @@ Public Class FrmContraRec
 
         Catch ex As Exception
             MsgBox(ex.ToString, vbInformation)
+        Finally
+            cnn.Dispose()
         End Try
     End Sub
 
@@ -266,7 +268,7 @@ Public Class FrmContraRec
                 Dim varSQL As String = "INSERT INTO CxPag (Capturo, NoDoc) VALUES(@Capturo, @NoDoc) SELECT SCOPE_IDENTITY()" 'último código SQL para obtener el último ID
 
                 Try
-                    Dim cnn As New SqlConnection(GlobalVariables.cstring)
+                    Using cnn As New SqlConnection(GlobalVariables.cstring)
                     Dim cmdo As New SqlCommand(varSQL, cnn)
                     cnn.Open()
                     cmdo.Parameters.AddWithValue("@Capturo", GlobalVariables.varUsuarioAcceso)
@@ -274,6 +276,7 @@ Public Class FrmContraRec
                     IdReg.Text = cmdo.ExecuteScalar()
                     cnn.Close()
                     cmdo = Nothing
+                    End Using
                     btnGrabar.Enabled = True
                     btnImprimir.Enabled = False
                     btnEliminar.Enabled = True
@@ -581,7 +584,7 @@ Public Class FrmContraRec
             'Eliminamos la partida de la base de datos
             Dim varSQLDel As String = "UPDATE RecepPed SET EstatusCR='DISPONIBLE' WHERE EXISTS (SELECT 1 FROM CxPagDet d WHERE d.NoFactura=RecepPed.NoFactura AND d.Proveedor=RecepPed.Proveedor AND d.NoSKU=RecepPed.NoSKU AND d.NoDoc=@NoDoc AND d.Linea=@Linea); DELETE FROM CxPagDet WHERE NoDoc=@NoDoc AND Linea=@Linea"
             Try
-                Dim cnn As New SqlConnection(GlobalVariables.cstring)
+                Using cnn As New SqlConnection(GlobalVariables.cstring)
                 Dim cmd As New SqlCommand(varSQLDel, cnn)
                 cnn.Open()
                 cmd.Parameters.AddWithValue("@NoDoc", NoDoc.Text)
@@ -590,6 +593,7 @@ Public Class FrmContraRec
                 ' double-clicked in the grid.
                 cmd.ExecuteNonQuery()
                 cnn.Close()
+                End Using
                 MsgBox("Atención! Partida eliminada exitosamente.", vbInformation, "Mensaje del Sistema")
                 'Recargamos el datagridview
                 CargarDGVDatos()

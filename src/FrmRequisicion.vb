@@ -371,7 +371,7 @@ Partial Public Class FrmRequisicion
 
             Try
 
-                Dim conn As New System.Data.SqlClient.SqlConnection(cstring)
+                Using conn As New System.Data.SqlClient.SqlConnection(cstring)
                 Dim cmd1 As New System.Data.SqlClient.SqlCommand(sqlop, conn)
 
                 conn.Open()
@@ -384,6 +384,7 @@ Partial Public Class FrmRequisicion
 
                 conn.Close()
                 cmd1 = Nothing
+                End Using
                 BtnGrabar.Enabled = True
                 btnImprimir.Enabled = False
                 BtnEliminar.Enabled = True
@@ -471,7 +472,7 @@ Partial Public Class FrmRequisicion
             MonedaSKU=@MonedaSKU, TC=@TC WHERE NoReq=@NoReq"
 
             Try
-                Dim conn As New System.Data.SqlClient.SqlConnection(cstring)
+                Using conn As New System.Data.SqlClient.SqlConnection(cstring)
                 Dim cmd1 As New System.Data.SqlClient.SqlCommand(sqlop, conn)
 
                 conn.Open()
@@ -518,6 +519,7 @@ Partial Public Class FrmRequisicion
 
                 cmd1.ExecuteNonQuery()
                 conn.Close()
+                End Using
 
                 ' Clearing save lets BtnNuevo start another requisition.
                 save = False
@@ -578,6 +580,8 @@ Partial Public Class FrmRequisicion
 
         Catch ex As Exception
             MsgBox(ex.ToString(), MsgBoxStyle.Information)
+        Finally
+            conn.Dispose()
         End Try
 
     End Sub
@@ -945,7 +949,7 @@ Partial Public Class FrmRequisicion
         End If
 
         Try
-            Dim con As New SqlConnection(GlobalVariables.cstring)
+            Using con As New SqlConnection(GlobalVariables.cstring)
             Dim cmd As New SqlCommand(Inserta, con)
             con.Open()
             cmd.Parameters.AddWithValue("@IdReq", Id.Text)
@@ -963,6 +967,7 @@ Partial Public Class FrmRequisicion
             cmd.Parameters.AddWithValue("@TipoMov", TipoMov.Text)
             cmd.ExecuteNonQuery()
             con.Close()
+            End Using
 
             ' The grid must be reloaded before BtnSum, because TotalizaReq sums the grid rows, not
             ' the database. BtnSum also sets VAT back to 0, so a VAT rate has to be chosen again
@@ -1047,13 +1052,14 @@ Partial Public Class FrmRequisicion
                 Dim sql As String = "DELETE FROM ReqDet WHERE NoReq=@NoReq AND Linea=@Linea"
                 Try
                     ' Ejecutamos la instrucción SQL
-                    Dim con As New SqlConnection(GlobalVariables.cstring)
+                    Using con As New SqlConnection(GlobalVariables.cstring)
                     Dim cmd As New SqlCommand(sql, con)
                     con.Open()
                     cmd.Parameters.AddWithValue("@NoReq", NoReq.Text)
                     cmd.Parameters.AddWithValue("@Linea", Linea.Text)
                     cmd.ExecuteNonQuery()
                     con.Close()
+                    End Using
                     MsgBox("Atención! Partida eliminada exitosamente.", vbInformation, "Mensaje del Sistema") ' Mostramos un mensaje de confirmación
                     CargarDGVDatos() ' Cargamos los datos en el control DataGridView
                     ReEnumeraLineas() ' Función para reenumerar los renglones

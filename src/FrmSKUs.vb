@@ -308,7 +308,7 @@ Partial Public Class FrmSKUs
 
             Try
 
-                Dim cnn As New SqlConnection(cstring)
+                Using cnn As New SqlConnection(cstring)
                 Dim com As New SqlCommand(strcomando, cnn)
 
                 cnn.Open()
@@ -318,6 +318,7 @@ Partial Public Class FrmSKUs
 
                 cnn.Close()
                 com = Nothing
+                End Using
 
                 btnGrabar.Enabled = True
                 btnImprimir.Enabled = False
@@ -395,7 +396,7 @@ Partial Public Class FrmSKUs
             SqlRegUpd = "UPDATE SKUMaster SET Capturo=@Capturo, NoReg=@NoReg, Fecha=@Fecha, FechaEnt=@FechaEnt, Cliente=@Cliente, Direccion=@Direccion, Responsable=@Responsable, Proyecto=@Proyecto, NoCotizacion=@NoCotizacion, NoOrdenC=@NoOrdenC, TipoSKU=@TipoSKU, MonedaSKU=@MonedaSKU, NoSKU=@NoSKU, Aplicacion=@Aplicacion, Presupuesto=@Presupuesto, Utilizado=@Utilizado, Disponible=@Disponible, EstatusSKU=@EstatusSKU, PrcIva=@PrcIva, MonedaOC=@MonedaOc, Subtotal=@Subtotal, Iva=@Iva, Total=@Total, Notas=@Notas, PrcIns=@PrcIns, PrcMaq=@PrcMaq, Requisitor=@Requisitor, Consecutivo=@Consecutivo WHERE ID =@Id"
 
             Try
-                Dim cn As New SqlClient.SqlConnection(cstring)
+                Using cn As New SqlClient.SqlConnection(cstring)
                 Dim cmd As New SqlClient.SqlCommand(SqlRegUpd, cn)
 
                 cn.Open()
@@ -438,6 +439,7 @@ Partial Public Class FrmSKUs
                 cmd.ExecuteNonQuery()
 
                 cn.Close()
+                End Using
 
                 save = False
                 btnImprimir.Enabled = True
@@ -516,6 +518,8 @@ Partial Public Class FrmSKUs
             cmd = Nothing
         Catch ex As Exception
             MsgBox(ex.ToString)
+        Finally
+            conn.Dispose()
         End Try
     End Sub
 
@@ -782,7 +786,7 @@ Partial Public Class FrmSKUs
             SqlDelDet = "DELETE FROM SKUDetalle WHERE NoRegSKU=@NoRegSKU AND Linea=@Linea"
 
             Try
-                Dim cn As New SqlClient.SqlConnection(cstring)
+                Using cn As New SqlClient.SqlConnection(cstring)
                 Dim cmd As New SqlClient.SqlCommand(SqlDelDet, cn)
 
                 cn.Open()
@@ -793,6 +797,7 @@ Partial Public Class FrmSKUs
                 cmd.ExecuteNonQuery()
 
                 cn.Close()
+                End Using
 
                 MsgBox("Atención! Partida eliminada exitosamente.", MsgBoxStyle.Information, "Mensaje del Sistema")
 
@@ -973,7 +978,7 @@ Partial Public Class FrmSKUs
         End If
 
         Try
-            Dim cnDet As New SqlConnection(cstring)
+            Using cnDet As New SqlConnection(cstring)
             Dim cmdDet As New SqlCommand(sSQL, cnDet)
 
             cnDet.Open()
@@ -996,6 +1001,7 @@ Partial Public Class FrmSKUs
 
             cmdDet.ExecuteNonQuery()
             cnDet.Close()
+            End Using
             CargarDGVDatos()
             EditoRegSKU = False
 

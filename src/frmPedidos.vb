@@ -260,7 +260,7 @@ Partial Public Class frmPedidos
             ' Saving later updates this row rather than inserting another.
             Dim SqlStr As String = "INSERT INTO Pedidos (Capturo, NoPedido) VALUES(@Capturo, @NoPedido) SELECT SCOPE_IDENTITY()"
             Try
-                Dim Conexion As New SqlConnection(cstring)
+                Using Conexion As New SqlConnection(cstring)
                 Dim SqlCmd As New SqlCommand(SqlStr, Conexion)
                 Conexion.Open()
                 SqlCmd.Parameters.AddWithValue("@Capturo", varUsuarioAcceso)
@@ -268,6 +268,7 @@ Partial Public Class frmPedidos
                 IdReg.Text = SqlCmd.ExecuteScalar
                 Conexion.Close()
                 SqlCmd = Nothing
+                End Using
 
                 btnGrabar.Enabled = True
                 btnImprimir.Enabled = False
@@ -343,7 +344,7 @@ Partial Public Class frmPedidos
             PassReg = True
             Dim SqlStr = "UPDATE Pedidos SET Capturo=@Capturo, NoPedido=@NoPedido, NoReq=@NoReq, Estatus=@Estatus, Fecha=@Fecha, FechaEnt=@FechaEnt, Proveedor=@Proveedor, Direccion=@Direccion, EnviarA=@EnviarA, DireccionEnv=@DireccionEnv, Atencion=@Atencion, MetodoEnv=@MetodoEnv, Obs=@Obs, PrcIva=@PrcIva, Moneda=@Moneda, Subtotal=@Subtotal, Iva=@Iva, Total=@Total, Notas=@Notas, NoSKU=@NoSKU, ClienteSKU=@ClienteSKU WHERE IDReg =@IDReg"
             Try
-                Dim Conexion As New SqlConnection(cstring)
+                Using Conexion As New SqlConnection(cstring)
                 Dim SqlCmd As New SqlCommand(SqlStr, Conexion)
                 Conexion.Open()
                 SqlCmd.Parameters.AddWithValue("@Capturo", varUsuarioAcceso)
@@ -372,6 +373,7 @@ Partial Public Class frmPedidos
                 SqlCmd.Parameters.AddWithValue("@IDReg", IdReg.Text)
                 SqlCmd.ExecuteNonQuery()
                 Conexion.Close()
+                End Using
                 ' save is cleared only after the UPDATE succeeds, so a failed save keeps the order
                 ' marked as in progress.
                 save = False
@@ -468,6 +470,8 @@ Partial Public Class frmPedidos
             command = Nothing
         Catch ex As Exception
             MsgBox(ex.ToString(), MsgBoxStyle.Information)
+        Finally
+            conn.Dispose()
         End Try
     End Sub
 
@@ -764,13 +768,14 @@ Partial Public Class frmPedidos
                 ' IdPedido.
                 Dim consulta As String = "DELETE FROM PedidosDet WHERE NoPedido=@NoPedido AND Linea=@Linea"
                 Try
-                    Dim conn As New SqlConnection(cstring)
+                    Using conn As New SqlConnection(cstring)
                     Dim cmd As New SqlCommand(consulta, conn)
                     conn.Open()
                     cmd.Parameters.AddWithValue("@NoPedido", NoPedido.Text)
                     cmd.Parameters.AddWithValue("@Linea", Linea.Text)
                     cmd.ExecuteNonQuery()
                     conn.Close()
+                    End Using
                     MsgBox("Atención! Partida eliminada exitosamente.", MsgBoxStyle.Information, "Mensaje del Sistema")
                     'Reenumera y actualiza -  UPDATE
                     CargarDGVDatos()
@@ -905,7 +910,7 @@ Partial Public Class frmPedidos
         End If
 
         Try
-            Dim conn As New SqlConnection(cstring)
+            Using conn As New SqlConnection(cstring)
             Dim cmd As New SqlCommand(consulta, conn)
             conn.Open()
             cmd.Parameters.AddWithValue("@IdPedido", IdReg.Text)
@@ -921,6 +926,7 @@ Partial Public Class frmPedidos
             cmd.Parameters.AddWithValue("@PorRecibir", CDbl(Cantidad.Text))
             cmd.ExecuteNonQuery()
             conn.Close()
+            End Using
             CargarDGVDatos()
             GlobalVariables.EditRegOCP = False
             btnSubTotal.PerformClick()
