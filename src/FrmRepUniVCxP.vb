@@ -35,7 +35,7 @@ Public Class FrmRepUniVCxP
             Dim rptDataSource As Microsoft.Reporting.WinForms.ReportDataSource = Nothing
             Dim rptDataSource_Sub1 As Microsoft.Reporting.WinForms.ReportDataSource = Nothing
             Dim rptDataSource_Sub2 As Microsoft.Reporting.WinForms.ReportDataSource = Nothing
-            Dim Params__ As Boolean = False
+            Dim ParámetrosDefinidos As Boolean = False
 
 
             Select Case varTipoReporte
@@ -43,7 +43,7 @@ Public Class FrmRepUniVCxP
                     SQLCen = "SELECT * FROM CxPag WHERE NoDoc=" & NoDoc
 
                     Report = "CuentasXPag\RptContraRec.rdlc"
-                    Params__ = True
+                    ParámetrosDefinidos = True
 
                 Case "POR PAGAR LIST"
                     SQLCen = "SELECT IdReg, NoDoc, Fecha, FechaProg, Semana, Tipo, Proveedor, Estatus, Facturas, SKUs,TotalDoc, TotalIns, TotalMaq, Moneda from CxPag where " & varCriterioConsulta & "ORDER BY NoDoc desc"
@@ -55,7 +55,7 @@ Public Class FrmRepUniVCxP
                 Case "EGRESOS-DEPTO"
                     SQLCen = "SELECT * from VwResumenPedidos where " & varCriterioConsulta & ""
                     Report = "CuentasXPag\RptEgresosDep.rdlc"
-                    Params__ = True
+                    ParámetrosDefinidos = True
 
                 Case Else
                     MessageBox.Show("Tipo de reporte no válido.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -83,7 +83,7 @@ Public Class FrmRepUniVCxP
                 .DataSources.Clear()
                 .ReportPath = Report
             End With
-            If Params__ = True AndAlso varTipoReporte = "CONTRA RECIBOS" Then
+            If ParámetrosDefinidos = True AndAlso varTipoReporte = "CONTRA RECIBOS" Then
                 Dim parametros(0) As Microsoft.Reporting.WinForms.ReportParameter
                 parametros(0) = New Microsoft.Reporting.WinForms.ReportParameter("MonedaTexto", MonedaTexto)
                 Me.RPVDatos.LocalReport.SetParameters(parametros)
