@@ -991,7 +991,7 @@ Public Class FrmContraRec
     End Sub
 
     Private Sub CboBusCR_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles CboBusCR.SelectionChangeCommitted
-        Dim VarNumeroDoc As String = CInt(CboBusCR.Text.Split("-")(0))
+        Dim VarNumeroDoc As Integer = CInt(CboBusCR.Text.Split("-")(0))
         CargaForm(VarNumeroDoc)
     End Sub
     Private Sub Proveedor_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles Proveedor.SelectionChangeCommitted

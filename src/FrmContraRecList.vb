@@ -213,23 +213,23 @@ Public Class FrmContraRecList
                 ' Single quotes are doubled only for the LIKE criteria. The numeric criteria go
                 ' through Val instead.
                 Dim filtroTexto As String = bsFiltro.Text.Replace("'", "''")
-                If CType(bsCriterio.ComboBox.Text, String) = "No. Doc." Then
+                If bsCriterio.ComboBox.Text = "No. Doc." Then
                     ' Val reads only the leading number of the text, so "12abc" searches 12 and
                     ' empty text searches 0.
                     varCriterioConsulta = " NoDoc = " & CLng(Val(bsFiltro.Text)) & " AND Fecha BETWEEN '" & dtpDesde.Value.ToString("yyyy-MM-dd") & "' AND '" & dtpHasta.Value.ToString("yyyy-MM-dd") & "'"
-                ElseIf CType(bsCriterio.ComboBox.Text, String) = "Semana" Then
+                ElseIf bsCriterio.ComboBox.Text = "Semana" Then
                     varCriterioConsulta = " Semana = " & CLng(Val(bsFiltro.Text)) & " AND Fecha BETWEEN '" & dtpDesde.Value.ToString("yyyy-MM-dd") & "' AND '" & dtpHasta.Value.ToString("yyyy-MM-dd") & "'"
-                ElseIf CType(bsCriterio.ComboBox.Text, String) = "Móneda" Then
+                ElseIf bsCriterio.ComboBox.Text = "Móneda" Then
                     varCriterioConsulta = " Moneda Like '%" & filtroTexto & "%' AND Fecha BETWEEN '" & dtpDesde.Value.ToString("yyyy-MM-dd") & "' AND '" & dtpHasta.Value.ToString("yyyy-MM-dd") & "'"
-                ElseIf CType(bsCriterio.ComboBox.Text, String) = "Tipo Doc." Then
+                ElseIf bsCriterio.ComboBox.Text = "Tipo Doc." Then
                     varCriterioConsulta = " Tipo Like '%" & filtroTexto & "%' AND Fecha BETWEEN '" & dtpDesde.Value.ToString("yyyy-MM-dd") & "' AND '" & dtpHasta.Value.ToString("yyyy-MM-dd") & "'"
-                ElseIf CType(bsCriterio.ComboBox.Text, String) = "Proveedor" Then
+                ElseIf bsCriterio.ComboBox.Text = "Proveedor" Then
                     varCriterioConsulta = " Proveedor like '%" & filtroTexto & "%' AND Fecha BETWEEN '" & dtpDesde.Value.ToString("yyyy-MM-dd") & "' AND '" & dtpHasta.Value.ToString("yyyy-MM-dd") & "'"
-                ElseIf CType(bsCriterio.ComboBox.Text, String) = "No. Factura" Then
+                ElseIf bsCriterio.ComboBox.Text = "No. Factura" Then
                     varCriterioConsulta = " Facturas like '%" & filtroTexto & "%' AND Fecha BETWEEN '" & dtpDesde.Value.ToString("yyyy-MM-dd") & "' AND '" & dtpHasta.Value.ToString("yyyy-MM-dd") & "'"
-                ElseIf CType(bsCriterio.ComboBox.Text, String) = "No. SKU" Then
+                ElseIf bsCriterio.ComboBox.Text = "No. SKU" Then
                     varCriterioConsulta = " SKUs like '%" & filtroTexto & "%' AND Fecha BETWEEN '" & dtpDesde.Value.ToString("yyyy-MM-dd") & "' AND '" & dtpHasta.Value.ToString("yyyy-MM-dd") & "'"
-                ElseIf CType(bsCriterio.ComboBox.Text, String) = "Estatus" Then
+                ElseIf bsCriterio.ComboBox.Text = "Estatus" Then
                     varCriterioConsulta = " Estatus like '%" & filtroTexto & "%' AND Fecha BETWEEN '" & dtpDesde.Value.ToString("yyyy-MM-dd") & "' AND '" & dtpHasta.Value.ToString("yyyy-MM-dd") & "'"
                 End If
                 LlenaDatos()
