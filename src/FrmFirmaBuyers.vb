@@ -37,9 +37,7 @@ Public Class FrmFirmaBuyers
     Private Sub btnGuardarImg_Click(sender As Object, e As EventArgs) Handles btnGuardarImg.Click
         Try
             Dim stream As New IO.MemoryStream()
-            Dim nveImage = CType(Foto.Image, Image)
-            nveImage.Save(stream, Foto.Image.RawFormat)
-            Dim foto1 As Byte() = stream.GetBuffer()
+            Foto.Image.Save(stream, Foto.Image.RawFormat)
             Using cn As New SqlConnection
             Dim sql As String
             cn.ConnectionString = cstring
