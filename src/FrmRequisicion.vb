@@ -1298,14 +1298,13 @@ Partial Public Class FrmRequisicion
         If (Solicitante.Text Is Nothing Or IsDBNull(Solicitante.Text) Or Solicitante.Text = "") Then
         Else
             If e.KeyCode = Keys.Enter Then
-                Dim Variable As String = CStr(Me.Solicitante.Text)
                 Dim SplitVariable As String()
                 ' The text is split as "Name-Dept", and only the first two parts are kept. Running
                 ' this again on text that has already been split leaves Solicitante as it is.
-                SplitVariable = Variable.Split("-")
-                Solicitante.Text = CStr(SplitVariable(0))
+                SplitVariable = Solicitante.Text.Split("-")
+                Solicitante.Text = SplitVariable(0)
                 If SplitVariable.Length > 1 Then
-                    Depto.Text = CStr(SplitVariable(1))
+                    Depto.Text = SplitVariable(1)
                 End If
             End If
         End If
@@ -1314,12 +1313,11 @@ Partial Public Class FrmRequisicion
     Private Sub Solicitante_Validated(sender As Object, e As EventArgs) Handles Solicitante.Validated
         If (Solicitante.Text Is Nothing Or IsDBNull(Solicitante.Text) Or Solicitante.Text = "") Then
         Else
-            Dim Variable As String = CStr(Me.Solicitante.Text)
             Dim SplitVariable As String()
-            SplitVariable = Variable.Split("-")
-            Solicitante.Text = CStr(SplitVariable(0))
+            SplitVariable = Solicitante.Text.Split("-")
+            Solicitante.Text = SplitVariable(0)
             If SplitVariable.Length > 1 Then
-                Depto.Text = CStr(SplitVariable(1))
+                Depto.Text = SplitVariable(1)
             End If
         End If
     End Sub
