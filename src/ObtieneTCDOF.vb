@@ -49,22 +49,24 @@ Module ObtieneTCDOF
 
         If numero >= 1000000 Then
             Dim millones As Long = numero \ 1000000
-            ' A millions count of 1 is written "UN MILLÓN", not "UNO MILLONES".
+            ' A millions count of 1 is written "UN MILLÓN", not "UNO MILLONES", and a count ending
+            ' in one takes "UN", as in "VEINTIUN MILLONES".
             If millones = 1 Then
                 letras &= "UN MILLÓN "
             Else
-                letras &= NumeroALetras(millones) & " MILLONES "
+                letras &= NumeroALetras(millones).Replace("UNO", "UN") & " MILLONES "
             End If
             numero = numero Mod 1000000
         End If
 
         If numero >= 1000 Then
             Dim miles As Long = numero \ 1000
-            ' A thousands count of 1 is written "MIL" alone, not "UNO MIL".
+            ' A thousands count of 1 is written "MIL" alone, not "UNO MIL", and a count ending in one
+            ' takes "UN", as in "VEINTIUN MIL".
             If miles = 1 Then
                 letras &= "MIL "
             Else
-                letras &= NumeroALetras(miles) & " MIL "
+                letras &= NumeroALetras(miles).Replace("UNO", "UN") & " MIL "
             End If
             numero = numero Mod 1000
         End If
@@ -76,9 +78,10 @@ Module ObtieneTCDOF
         End If
 
         If numero >= 20 Then
-            letras &= decenas(numero \ 10)
+            ' 21 to 29 are one word, as in "VEINTIDOS", and the other tens join their units with "Y".
+            letras &= If(numero > 20 AndAlso numero < 30, "VEINTI", decenas(numero \ 10))
             If numero Mod 10 > 0 Then
-                letras &= " Y " & unidades(numero Mod 10)
+                letras &= If(numero < 30, "", " Y ") & unidades(numero Mod 10)
             End If
         ElseIf numero >= 10 Then
             ' For 10 to 19, subtracting 10 gives the index into the especiales table.

@@ -15,7 +15,8 @@ Public Class ImporteConLetraTests
     <Fact>
     Public Sub OtraMonedaYCienEnLosMiles()
         Assert.Equal("MIL CIEN 05/100", ObtieneTCDOF.ImporteConLetra(1100.05D, "EURO"))
-        Assert.Equal("DOS MILLONES CIENTO UNO MIL QUINCE 00/100", ObtieneTCDOF.ImporteConLetra(2101015D, "EURO"))
+        Assert.Equal("DOS MILLONES CIENTO UN MIL QUINCE 00/100", ObtieneTCDOF.ImporteConLetra(2101015D, "EURO"))
+        Assert.Equal("VEINTIUN MILLONES TREINTA Y UN MIL VEINTIDOS 00/100", ObtieneTCDOF.ImporteConLetra(21031022D, "EURO"))
     End Sub
 
 End Class
